@@ -1,0 +1,12 @@
+Imports NorvaNex.FlatLib
+Imports NorvaNex.AtCoreLib.ConstantsAndDeclares
+Imports NorvaNex.FlatLib.ConstantsAndDeclares
+Imports NorvaNex.AtFlatLib
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+End Class
