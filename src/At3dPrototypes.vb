@@ -9,7 +9,7 @@
 ''' array from that address. Most of these calls carry no length, so any array the library writes
 ''' into must already be large enough before the call.
 ''' </summary>
-Module At3dPrototypes
+Public Module At3dPrototypes
 ' Start, Stop, Show and Hide
 Public Declare Function At3d_Start Lib "at3dx.dll" () As Integer
 ''' <summary>
@@ -17,13 +17,13 @@ Public Declare Function At3d_Start Lib "at3dx.dll" () As Integer
 ''' </summary>
 Public Declare Function At3d_Stop Lib "at3dx.dll" () As Integer
 Public Declare Sub At3d_ShowSecurity Lib "at3dx.dll" ()
-Public Declare Sub At3d_Show Lib "at3dx.dll" ()
+Public Declare Function At3d_Show Lib "at3dx.dll" () As Integer
 Public Declare Sub At3d_Hide Lib "at3dx.dll" ()
 ' FormStyle - Always On Top On or Off
 Public Declare Sub At3d_FormStyle Lib "at3dx.dll" (ByVal onTopFlag As Integer)
 ' Size and Postion
-Public Declare Sub At3d_Size Lib "at3dx.dll" (ByVal width As Integer, ByVal height As Integer)
-Public Declare Sub At3d_Position Lib "at3dx.dll" (ByVal left As Integer, ByVal top As Integer)
+Public Declare Function At3d_Size Lib "at3dx.dll" (ByVal width As Integer, ByVal height As Integer) As Integer
+Public Declare Function At3d_Position Lib "at3dx.dll" (ByVal left As Integer, ByVal top As Integer) As Integer
 ' UseWireframe
 Public Declare Sub At3d_UseWireframe Lib "at3dx.dll" (ByVal type As Integer)
 ' PlaneIndicator
@@ -33,7 +33,7 @@ Public Declare Sub At3d_ViewType Lib "at3dx.dll" (ByVal parallelFlag As Integer)
 ' SetParent
 Public Declare Function At3d_SetParent Lib "at3dx.dll" (ByVal hwnd As IntPtr) As Integer
 ' SetCaption
-Public Declare Sub At3d_SetCaption Lib "at3dx.dll" (ByRef name As Byte)
+Public Declare Function At3d_SetCaption Lib "at3dx.dll" (ByRef name As Byte) As Integer
 ' Camera Control
 Public Declare Function At3d_GetCameraViewPoint Lib "at3dx.dll" (ByRef xPtr As Double, ByRef yPtr As Double, ByRef zPtr As Double) As Integer
 Public Declare Function At3d_SetCameraViewPoint Lib "at3dx.dll" (ByVal x As Double, ByVal y As Double, ByVal z As Double) As Integer
@@ -103,7 +103,7 @@ Public Declare Function At3d_ReadFlag Lib "at3dx.dll" (ByVal flagType As Integer
 ''' <summary>
 ''' flagType is an At3d_LibFlag code, and flagValue is passed through unchanged as a 32-bit Integer.
 ''' </summary>
-Public Declare Sub At3d_WriteFlag Lib "at3dx.dll" (ByVal flagType As Integer, ByVal flagValue As Integer)
+Public Declare Function At3d_WriteFlag Lib "at3dx.dll" (ByVal flagType As Integer, ByVal flagValue As Integer) As Integer
 ' CheckName
 Public Declare Function At3d_CheckName Lib "at3dx.dll" (ByRef name As Byte) As Integer
 ' Change Layer Name
@@ -682,7 +682,7 @@ Public Declare Sub At3d_Set_KML_Model Lib "at3dx.dll" (ByVal latitude As Double,
 Public Declare Sub At3d_Set_KML_ModelEx Lib "at3dx.dll" (ByVal latitude As Double, ByVal longitude As Double, ByVal altitude As Double, ByVal altitudeMode As Integer, ByVal heading As Double, ByVal tilt As Double, ByVal roll As Double, ByVal scaleX As Double, ByVal scaleY As Double, ByVal scaleZ As Double)
 Public Declare Sub At3d_Set_KML_ModelImage_Folders Lib "at3dx.dll" (ByVal useModelsFlag As Integer, ByRef modelsFolderNamePtr As Byte, ByVal useImagesFlag As Integer, ByRef imagesFolderNamePtr As Byte)
 ' Set Application Handle
-Public Declare Sub At3d_SetAppHandle Lib "at3dx.dll" (ByVal hwndApp As IntPtr)
+Public Declare Function At3d_SetAppHandle Lib "at3dx.dll" (ByVal hwndApp As IntPtr) As Integer
 ' Rotate Camera Simulation
 Public Declare Sub At3d_Rotate_Camera_Simulation_Start Lib "at3dx.dll" (ByVal mouseX As Integer, ByVal mouseY As Integer, ByVal seconds As Double)
 Public Declare Sub At3d_Rotate_Camera_Simulation_Stop Lib "at3dx.dll" ()

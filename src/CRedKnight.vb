@@ -3,31 +3,6 @@ Option Explicit On
 
 Partial Public Class CRedKnight
 	''' <summary>
-	''' Value type: reading an element out of an array gives a copy of x, y and z, so changing that
-	''' copy leaves the array unchanged.
-	''' </summary>
-	Structure TEST_XYZ
-		Dim x As Single
-		Dim y As Single
-		Dim z As Single
-	End Structure
-	''' <summary>
-	''' mat_ix has no bounds, so it is Nothing until sized. Copying this structure copies only the
-	''' array reference, and both copies then share one index array.
-	''' </summary>
-	Structure TEST_TRIANGLE1
-		Dim mat_ix() As Integer
-	End Structure
-	
-	''' <summary>
-	''' Both arrays start as Nothing; check before reading Length or looping.
-	''' </summary>
-	Structure TEST_3D_DATA1
-		Dim X_Array() As TEST_XYZ
-		Dim Z_Array() As TEST_TRIANGLE1
-	End Structure
-	
-	''' <summary>
 	''' Each array field below is Nothing until it is assigned or sized.
 	''' </summary>
 	Public layerCount As Integer

@@ -36,7 +36,7 @@ Partial Public Class Form1
         rc = At3d_SetParent(ViewPanel.Handle)
         ' GetBytes must return at least one byte, or reading ByteArray(0) throws
         ' IndexOutOfRangeException.
-        ByteArray = GetBytes("DLL (at3d)")
+        ByteArray = AE.GetBytes("DLL (at3d)")
         rc = At3d_SetCaption(ByteArray(0))
 
         'screen updates

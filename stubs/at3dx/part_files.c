@@ -1,0 +1,1 @@
+/* ---- files: OBJ, buffers, KML values, DEM grid ---- */

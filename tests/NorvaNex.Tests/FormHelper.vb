@@ -1,0 +1,70 @@
+' Test helpers: the real Form1 shown under a display, the stand-in's trace, and answers to the
+' modal dialogs (Mono's file dialogs and message boxes are managed forms, found in OpenForms).
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module FormHelper
+    Public ReadOnly TracePath As String = Path.Combine(Path.GetTempPath(), "norvanex-tests-trace.txt")
+
+    ''' <summary>Builds and shows Form1 with a fresh trace file.</summary>
+    Public Function ShowForm() As NorvaNex.Form1
+        Environment.SetEnvironmentVariable("AT3DX_TRACE", TracePath)
+        File.WriteAllText(TracePath, "")
+        Dim f As New NorvaNex.Form1()
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>The trace's lines written since the last ShowForm or ClearTrace.</summary>
+    Public Function TraceLines() As String()
+        Return File.ReadAllLines(TracePath)
+    End Function
+
+    Public Sub ClearTrace()
+        File.WriteAllText(TracePath, "")
+    End Sub
+
+    ''' <summary>Clicks a button while answering the modal forms it opens: each answer is
+    ''' either a file name for the next file dialog or the text of a message box button.</summary>
+    Public Sub ClickAnswering(ByVal button As Button, ByVal ParamArray answers() As String)
+        Dim pending As New Queue(Of String)(answers)
+        Dim t As New Timer()
+        t.Interval = 100
+        AddHandler t.Tick, Sub()
+                               If pending.Count = 0 Then t.Stop() : Return
+                               For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If AnswerForm(frm, pending.Peek()) Then pending.Dequeue() : Exit For
+                               Next
+                           End Sub
+        t.Start()
+        button.PerformClick()
+        t.Stop()
+        Application.DoEvents()
+    End Sub
+
+    Private Function AnswerForm(ByVal frm As Form, ByVal answer As String) As Boolean
+        Dim typeName As String = frm.GetType().Name
+        If typeName = "DialogForm" Then
+            Dim combos = AllControls(frm).OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).ToList()
+            combos(1).Text = answer
+            Dim ok = AllControls(frm).OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save")
+            ok.PerformClick()
+            Return True
+        ElseIf typeName = "MessageBoxForm" Then
+            Dim b = AllControls(frm).OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
+            If b Is Nothing Then Return False
+            b.PerformClick()
+            Return True
+        End If
+        Return False
+    End Function
+
+    Private Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Dim list As New List(Of Control)
+        For Each c As Control In parent.Controls
+            list.Add(c)
+            list.AddRange(AllControls(c))
+        Next
+        Return list
+    End Function
+End Module
