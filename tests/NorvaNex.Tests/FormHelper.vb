@@ -3,7 +3,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Module FormHelper
-    Public ReadOnly TracePath As String = Path.Combine(Path.GetTempPath(), "norvanex-tests-trace.txt")
+    Public ReadOnly TracePath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "at3dx-trace.txt")
 
     ''' <summary>Builds and shows Form1 with a fresh trace file.</summary>
     Public Function ShowForm() As NorvaNex.Form1
