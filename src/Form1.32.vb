@@ -245,7 +245,7 @@ Partial Public Class Form1
         Else
             OglSnapShot_Bitmap.Dispose()
         End If
-        OglSnapShot_Bitmap = New Bitmap(wid, hgt, lineWidth, System.Drawing.Imaging.PixelFormat.Format24bppRgb, dataOfst)
+        OglSnapShot_Bitmap = New Bitmap(wid, hgt, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         OglSnapshot_Image.Image = OglSnapShot_Bitmap
 
         For yIdx = 0 To hgt - 1

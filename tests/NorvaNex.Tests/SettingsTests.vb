@@ -1,0 +1,185 @@
+' Values the program sets in the library and reads back: colour maps and DXF pens, lights,
+' Kerkythea, text, and the settings that only reach the library (read from the trace).
+Public Class SettingsTests
+    <Fact>
+    Public Sub BackgroundColourMapsRoundTripForEachTypeAndDxfPenGivesItsColour()
+        Dim f = ShowForm()
+        f.TabControl1.SelectedTab = f.TabPageObject
+        f.BackgroundCombo.SelectedIndex = 3
+        f.BackgroundRed.Text = "0.1" : f.BackgroundGreen.Text = "0.2" : f.BackgroundBlue.Text = "0.3"
+        f.BackgroundSet.PerformClick()
+        f.BackgroundCombo.SelectedIndex = 4
+        f.BackgroundRed.Text = "0.5" : f.BackgroundGreen.Text = "0.25" : f.BackgroundBlue.Text = "1"
+        f.BackgroundSet.PerformClick()
+        f.BackgroundCombo.SelectedIndex = 3
+        f.BackgroundGet.PerformClick()
+        Assert.Equal({"0.1", "0.2", "0.3"}, {f.BackgroundRed.Text, f.BackgroundGreen.Text, f.BackgroundBlue.Text})
+        f.BackgroundCombo.SelectedIndex = 4
+        f.BackgroundGet.PerformClick()
+        Assert.Equal({"0.5", "0.25", "1"}, {f.BackgroundRed.Text, f.BackgroundGreen.Text, f.BackgroundBlue.Text})
+        f.TabControl1.SelectedTab = f.TabPageRead
+        f.Red.Text = "1" : f.Green.Text = "0" : f.Blue.Text = "0"
+        f.GetDxfPen.PerformClick()
+        Assert.Equal("1", f.DxfPen.Text)
+        Assert.Equal({"1", "0", "0"}, {f.DxfRed.Text, f.DxfGreen.Text, f.DxfBlue.Text})
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DxfPenIsTheNearestPaletteColourNotAnExactMatch()
+        Dim f = ShowForm()
+        f.TabControl1.SelectedTab = f.TabPageRead
+        f.Red.Text = "0.6" : f.Green.Text = "0.05" : f.Blue.Text = "0.05"
+        f.GetDxfPen.PerformClick()
+        Assert.Equal("12", f.DxfPen.Text)
+        Assert.Equal({"0.65", "0", "0"}, {f.DxfRed.Text, f.DxfGreen.Text, f.DxfBlue.Text})
+        f.Red.Text = "0.49" : f.Green.Text = "0.52" : f.Blue.Text = "0.5"
+        f.GetDxfPen.PerformClick()
+        Assert.Equal("8", f.DxfPen.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GlobalAmbientAndEachLightShowWhatWasSet()
+        Dim f = ShowForm()
+        f.TabControl1.SelectedTab = f.TabPageDefault
+        f.OglGlobalAmbientRed.Text = "0.3" : f.OglGlobalAmbientGreen.Text = "0.4" : f.OglGlobalAmbientBlue.Text = "0.5"
+        f.SetOglGlobalAmbient.PerformClick()
+        f.OglGlobalAmbientRed.Text = ""
+        f.GetOglGlobalAmbient.PerformClick()
+        Assert.Equal({"0.3", "0.4", "0.5"}, {f.OglGlobalAmbientRed.Text, f.OglGlobalAmbientGreen.Text, f.OglGlobalAmbientBlue.Text})
+        f.OglLight5.Checked = True
+        f.OglLightEnabled.Checked = True
+        f.OglLightDiffuseRed.Text = "0.7" : f.OglLightDiffuseGreen.Text = "0.6" : f.OglLightDiffuseBlue.Text = "0.5"
+        f.OglLightPositionX.Text = "1" : f.OglLightPositionY.Text = "2" : f.OglLightPositionZ.Text = "3"
+        f.SetOglLight.PerformClick()
+        f.OglLight0.Checked = True
+        Assert.Equal("1", f.OglLightDiffuseRed.Text)
+        Assert.Equal("0", f.OglLightPositionX.Text)
+        f.OglLight5.Checked = True
+        Assert.True(f.OglLightEnabled.Checked)
+        Assert.Equal({"0.7", "0.6", "0.5"}, {f.OglLightDiffuseRed.Text, f.OglLightDiffuseGreen.Text, f.OglLightDiffuseBlue.Text})
+        Assert.Equal({"1", "2", "3"}, {f.OglLightPositionX.Text, f.OglLightPositionY.Text, f.OglLightPositionZ.Text})
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub KerkytheaGetShowsTheValuesSent()
+        Dim f = ShowForm()
+        f.TabControl1.SelectedTab = f.TabPageKerkythea
+        f.KerkytheaPointMultiplier.Text = "2.5"
+        f.KerkytheaSpotFallOff.Text = "100"
+        f.KerkytheaSpotHotFraction.Text = "0.25"
+        f.KerkytheaDirectionalRadius.Text = "0.75"
+        f.KerkytheaSpotReplace.Checked = True
+        f.KerkytheaSetData.PerformClick()
+        f.KerkytheaPointMultiplier.Text = "" : f.KerkytheaSpotFallOff.Text = ""
+        f.KerkytheaSpotHotFraction.Text = "" : f.KerkytheaDirectionalRadius.Text = ""
+        f.KerkytheaSpotReplace.Checked = False
+        f.KerkytheaGetData.PerformClick()
+        Assert.Equal({"2.5", "100", "0.25", "0.75"}, {f.KerkytheaPointMultiplier.Text, f.KerkytheaSpotFallOff.Text, f.KerkytheaSpotHotFraction.Text, f.KerkytheaDirectionalRadius.Text})
+        Assert.True(f.KerkytheaSpotReplace.Checked)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SnapshotShowsAFrameOfTheBackgroundColour()
+        Dim f = ShowForm()
+        f.TabControl1.SelectedTab = f.TabPageObject
+        f.BackgroundCombo.SelectedIndex = 3
+        f.BackgroundRed.Text = "1" : f.BackgroundGreen.Text = "0.5" : f.BackgroundBlue.Text = "0"
+        f.BackgroundSet.PerformClick()
+        f.TabControl1.SelectedTab = f.TabPageBitmap
+        f.GetOglSnapshot.PerformClick()
+        Dim bmp = CType(f.OglSnapshot_Image.Image, System.Drawing.Bitmap)
+        For Each p In {New System.Drawing.Point(0, 0), New System.Drawing.Point(bmp.Width - 1, bmp.Height - 1)}
+            Dim c = bmp.GetPixel(p.X, p.Y)
+            Assert.Equal({255, 128, 0}, {CInt(c.R), CInt(c.G), CInt(c.B)})
+        Next
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub TextIsSentWithItsSettingsAndSelectFontSetsTheName()
+        Dim f = ShowForm()
+        f.TabControl1.SelectedTab = f.TabPageText
+        Dim chosen As String = Nothing
+        Dim t As New Timer() With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If frm.GetType().Name <> "DialogForm" Then Continue For
+                                   Dim list = AllOf(Of ListBox)(frm).First()
+                                   list.SelectedIndex = list.Items.Count - 1
+                                   chosen = list.Text
+                                   AllOf(Of Button)(frm).First(Function(b) b.Text = "OK").PerformClick()
+                                   t.Stop()
+                               Next
+                           End Sub
+        t.Start()
+        f.TextSelectFont.PerformClick()
+        t.Stop()
+        Assert.Contains(TraceLines(), Function(l) l.StartsWith("_controlfp "))
+        Assert.False(String.IsNullOrEmpty(chosen))
+        Assert.Equal(chosen, f.TextFontName.Text)
+        ClearTrace()
+        f.TextEdit.Text = "Abc"
+        f.TextHeight.Text = "2" : f.TextDepth.Text = "0.5" : f.TextBorder.Text = "0.1"
+        f.TextExtrude.Checked = True
+        f.ConvertText.PerformClick()
+        Dim lines = TraceLines()
+        Assert.Contains("At3d_TTF_SetFaceName """ & chosen & """", lines)
+        Assert.Contains("At3d_WriteFlag 58 1", lines)
+        Assert.Contains("At3d_TTF_SetHeight 2", lines)
+        Assert.Contains("At3d_TTF_SetDepth 0.5", lines)
+        Assert.Contains("At3d_TTF_SetBorder 0.1", lines)
+        Assert.Equal("At3d_TTF_To3D ""Abc"" -> 0", lines.Last())
+        Clipboard.SetText("Grüße")
+        f.TextPaste.PerformClick()
+        Assert.Equal("Grüße", f.TextUnicodeEdit.Text)
+        f.ConvertUnicodeText.PerformClick()
+        Assert.Equal("At3d_TTF_Unicode_To_3D ""Grüße"" -> 0", TraceLines().Last())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OtherSettingsReachTheLibraryAsTyped()
+        Dim f = ShowForm()
+        f.TabControl1.SelectedTab = f.TabPageWrite
+        f.MayaVersion.Text = "2011"
+        f.SetMayaVersion.PerformClick()
+        f.DirectxFramePrefix.Text = "F_"
+        f.SetDirectxFramePrefix.PerformClick()
+        f.NewEmbeddedName.Text = ""
+        f.RenameEmbeddedTextures.PerformClick()
+        f.Convert3D_To_2D.PerformClick()
+        f.SetWhiteForUvLayers.PerformClick()
+        f.TabControl1.SelectedTab = f.TabPageView
+        f.RevolveCameraX.Text = "1" : f.RevolveCameraY.Text = "2" : f.RevolveCameraZ.Text = "3" : f.RevolveCameraSeconds.Text = "0.5"
+        f.RevolveCameraStart.PerformClick()
+        f.RevolveCameraStop.PerformClick()
+        f.RotateCameraSimulateX.Text = "4" : f.RotateCameraSimulateY.Text = "-2" : f.RotateCameraSimulateSeconds.Text = "0.25"
+        f.RotateCameraSimulateStart.PerformClick()
+        f.RotateCameraSimulateStop.PerformClick()
+        f.ShowStatusbar.PerformClick()
+        f.HideStatusbar.PerformClick()
+        f.ShowSecurity.PerformClick()
+        Dim lines = TraceLines()
+        For Each expected In {"At3d_Set_Maya_Version ""2011""", "At3d_Set_DirectX_Frame_Prefix 1 ""F_""",
+                              "At3d_Rename_Embedded_Textures ""null""", "At3d_Convert_3D_To_2D", "At3d_Set_White_For_UV_Layers",
+                              "At3d_Revolve_Camera_Start 1 2 3 0.5", "At3d_Revolve_Camera_Stop",
+                              "At3d_Rotate_Camera_Simulation_Start 4 -2 0.25", "At3d_Rotate_Camera_Simulation_Stop",
+                              "At3d_Show_Statusbar", "At3d_Hide_Statusbar", "At3d_ShowSecurity"}
+            Assert.Contains(expected, lines)
+        Next
+        f.Close()
+    End Sub
+
+    Friend Shared Function AllOf(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(CType(c, T))
+            found.AddRange(AllOf(Of T)(c))
+        Next
+        Return found
+    End Function
+End Class
