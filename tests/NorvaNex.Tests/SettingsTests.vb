@@ -4,22 +4,20 @@ Public Class SettingsTests
     <Fact>
     Public Sub BackgroundColourMapsRoundTripForEachTypeAndDxfPenGivesItsColour()
         Dim f = ShowForm()
-        f.TabControl1.SelectedTab = f.TabPageObject
         f.BackgroundCombo.SelectedIndex = 3
         f.BackgroundRed.Text = "0.1" : f.BackgroundGreen.Text = "0.2" : f.BackgroundBlue.Text = "0.3"
-        f.BackgroundSet.PerformClick()
+        ClickOnItsTab(f.BackgroundSet)
         f.BackgroundCombo.SelectedIndex = 4
         f.BackgroundRed.Text = "0.5" : f.BackgroundGreen.Text = "0.25" : f.BackgroundBlue.Text = "1"
-        f.BackgroundSet.PerformClick()
+        ClickOnItsTab(f.BackgroundSet)
         f.BackgroundCombo.SelectedIndex = 3
-        f.BackgroundGet.PerformClick()
+        ClickOnItsTab(f.BackgroundGet)
         Assert.Equal({"0.1", "0.2", "0.3"}, {f.BackgroundRed.Text, f.BackgroundGreen.Text, f.BackgroundBlue.Text})
         f.BackgroundCombo.SelectedIndex = 4
-        f.BackgroundGet.PerformClick()
+        ClickOnItsTab(f.BackgroundGet)
         Assert.Equal({"0.5", "0.25", "1"}, {f.BackgroundRed.Text, f.BackgroundGreen.Text, f.BackgroundBlue.Text})
-        f.TabControl1.SelectedTab = f.TabPageRead
         f.Red.Text = "1" : f.Green.Text = "0" : f.Blue.Text = "0"
-        f.GetDxfPen.PerformClick()
+        ClickOnItsTab(f.GetDxfPen)
         Assert.Equal("1", f.DxfPen.Text)
         Assert.Equal({"1", "0", "0"}, {f.DxfRed.Text, f.DxfGreen.Text, f.DxfBlue.Text})
         f.Close()
@@ -28,13 +26,12 @@ Public Class SettingsTests
     <Fact>
     Public Sub DxfPenIsTheNearestPaletteColourNotAnExactMatch()
         Dim f = ShowForm()
-        f.TabControl1.SelectedTab = f.TabPageRead
         f.Red.Text = "0.6" : f.Green.Text = "0.05" : f.Blue.Text = "0.05"
-        f.GetDxfPen.PerformClick()
+        ClickOnItsTab(f.GetDxfPen)
         Assert.Equal("12", f.DxfPen.Text)
         Assert.Equal({"0.65", "0", "0"}, {f.DxfRed.Text, f.DxfGreen.Text, f.DxfBlue.Text})
         f.Red.Text = "0.49" : f.Green.Text = "0.52" : f.Blue.Text = "0.5"
-        f.GetDxfPen.PerformClick()
+        ClickOnItsTab(f.GetDxfPen)
         Assert.Equal("8", f.DxfPen.Text)
         f.Close()
     End Sub
@@ -42,17 +39,16 @@ Public Class SettingsTests
     <Fact>
     Public Sub GlobalAmbientAndEachLightShowWhatWasSet()
         Dim f = ShowForm()
-        f.TabControl1.SelectedTab = f.TabPageDefault
         f.OglGlobalAmbientRed.Text = "0.3" : f.OglGlobalAmbientGreen.Text = "0.4" : f.OglGlobalAmbientBlue.Text = "0.5"
-        f.SetOglGlobalAmbient.PerformClick()
+        ClickOnItsTab(f.SetOglGlobalAmbient)
         f.OglGlobalAmbientRed.Text = ""
-        f.GetOglGlobalAmbient.PerformClick()
+        ClickOnItsTab(f.GetOglGlobalAmbient)
         Assert.Equal({"0.3", "0.4", "0.5"}, {f.OglGlobalAmbientRed.Text, f.OglGlobalAmbientGreen.Text, f.OglGlobalAmbientBlue.Text})
         f.OglLight5.Checked = True
         f.OglLightEnabled.Checked = True
         f.OglLightDiffuseRed.Text = "0.7" : f.OglLightDiffuseGreen.Text = "0.6" : f.OglLightDiffuseBlue.Text = "0.5"
         f.OglLightPositionX.Text = "1" : f.OglLightPositionY.Text = "2" : f.OglLightPositionZ.Text = "3"
-        f.SetOglLight.PerformClick()
+        ClickOnItsTab(f.SetOglLight)
         f.OglLight0.Checked = True
         Assert.Equal("1", f.OglLightDiffuseRed.Text)
         Assert.Equal("0", f.OglLightPositionX.Text)
@@ -66,17 +62,16 @@ Public Class SettingsTests
     <Fact>
     Public Sub KerkytheaGetShowsTheValuesSent()
         Dim f = ShowForm()
-        f.TabControl1.SelectedTab = f.TabPageKerkythea
         f.KerkytheaPointMultiplier.Text = "2.5"
         f.KerkytheaSpotFallOff.Text = "100"
         f.KerkytheaSpotHotFraction.Text = "0.25"
         f.KerkytheaDirectionalRadius.Text = "0.75"
         f.KerkytheaSpotReplace.Checked = True
-        f.KerkytheaSetData.PerformClick()
+        ClickOnItsTab(f.KerkytheaSetData)
         f.KerkytheaPointMultiplier.Text = "" : f.KerkytheaSpotFallOff.Text = ""
         f.KerkytheaSpotHotFraction.Text = "" : f.KerkytheaDirectionalRadius.Text = ""
         f.KerkytheaSpotReplace.Checked = False
-        f.KerkytheaGetData.PerformClick()
+        ClickOnItsTab(f.KerkytheaGetData)
         Assert.Equal({"2.5", "100", "0.25", "0.75"}, {f.KerkytheaPointMultiplier.Text, f.KerkytheaSpotFallOff.Text, f.KerkytheaSpotHotFraction.Text, f.KerkytheaDirectionalRadius.Text})
         Assert.True(f.KerkytheaSpotReplace.Checked)
         f.Close()
@@ -85,12 +80,10 @@ Public Class SettingsTests
     <Fact>
     Public Sub SnapshotShowsAFrameOfTheBackgroundColour()
         Dim f = ShowForm()
-        f.TabControl1.SelectedTab = f.TabPageObject
         f.BackgroundCombo.SelectedIndex = 3
         f.BackgroundRed.Text = "1" : f.BackgroundGreen.Text = "0.5" : f.BackgroundBlue.Text = "0"
-        f.BackgroundSet.PerformClick()
-        f.TabControl1.SelectedTab = f.TabPageBitmap
-        f.GetOglSnapshot.PerformClick()
+        ClickOnItsTab(f.BackgroundSet)
+        ClickOnItsTab(f.GetOglSnapshot)
         Dim bmp = CType(f.OglSnapshot_Image.Image, System.Drawing.Bitmap)
         For Each p In {New System.Drawing.Point(0, 0), New System.Drawing.Point(bmp.Width - 1, bmp.Height - 1)}
             Dim c = bmp.GetPixel(p.X, p.Y)
@@ -102,13 +95,13 @@ Public Class SettingsTests
     <Fact>
     Public Sub TextIsSentWithItsSettingsAndSelectFontSetsTheName()
         Dim f = ShowForm()
-        f.TabControl1.SelectedTab = f.TabPageText
         Dim chosen As String = Nothing
+        Dim family = New System.Drawing.Font("Arial", 16).Name ' the family the dialog opens on
         Dim t As New Timer() With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If frm.GetType().Name <> "DialogForm" Then Continue For
-                                   Dim list = AllOf(Of ListBox)(frm).First()
+                                   Dim list = AllOf(Of ListBox)(frm).First(Function(l) l.Items.Contains(family))
                                    list.SelectedIndex = list.Items.Count - 1
                                    chosen = list.Text
                                    AllOf(Of Button)(frm).First(Function(b) b.Text = "OK").PerformClick()
@@ -116,7 +109,7 @@ Public Class SettingsTests
                                Next
                            End Sub
         t.Start()
-        f.TextSelectFont.PerformClick()
+        ClickOnItsTab(f.TextSelectFont)
         t.Stop()
         Assert.Contains(TraceLines(), Function(l) l.StartsWith("_controlfp "))
         Assert.False(String.IsNullOrEmpty(chosen))
@@ -125,7 +118,7 @@ Public Class SettingsTests
         f.TextEdit.Text = "Abc"
         f.TextHeight.Text = "2" : f.TextDepth.Text = "0.5" : f.TextBorder.Text = "0.1"
         f.TextExtrude.Checked = True
-        f.ConvertText.PerformClick()
+        ClickOnItsTab(f.ConvertText)
         Dim lines = TraceLines()
         Assert.Contains("At3d_TTF_SetFaceName """ & chosen & """", lines)
         Assert.Contains("At3d_WriteFlag 58 1", lines)
@@ -134,9 +127,9 @@ Public Class SettingsTests
         Assert.Contains("At3d_TTF_SetBorder 0.1", lines)
         Assert.Equal("At3d_TTF_To3D ""Abc"" -> 0", lines.Last())
         Clipboard.SetText("Grüße")
-        f.TextPaste.PerformClick()
+        ClickOnItsTab(f.TextPaste)
         Assert.Equal("Grüße", f.TextUnicodeEdit.Text)
-        f.ConvertUnicodeText.PerformClick()
+        ClickOnItsTab(f.ConvertUnicodeText)
         Assert.Equal("At3d_TTF_Unicode_To_3D ""Grüße"" -> 0", TraceLines().Last())
         f.Close()
     End Sub
@@ -144,25 +137,23 @@ Public Class SettingsTests
     <Fact>
     Public Sub OtherSettingsReachTheLibraryAsTyped()
         Dim f = ShowForm()
-        f.TabControl1.SelectedTab = f.TabPageWrite
         f.MayaVersion.Text = "2011"
-        f.SetMayaVersion.PerformClick()
+        ClickOnItsTab(f.SetMayaVersion)
         f.DirectxFramePrefix.Text = "F_"
-        f.SetDirectxFramePrefix.PerformClick()
+        ClickOnItsTab(f.SetDirectxFramePrefix)
         f.NewEmbeddedName.Text = ""
-        f.RenameEmbeddedTextures.PerformClick()
-        f.Convert3D_To_2D.PerformClick()
-        f.SetWhiteForUvLayers.PerformClick()
-        f.TabControl1.SelectedTab = f.TabPageView
+        ClickOnItsTab(f.RenameEmbeddedTextures)
+        ClickOnItsTab(f.Convert3D_To_2D)
+        ClickOnItsTab(f.SetWhiteForUvLayers)
         f.RevolveCameraX.Text = "1" : f.RevolveCameraY.Text = "2" : f.RevolveCameraZ.Text = "3" : f.RevolveCameraSeconds.Text = "0.5"
-        f.RevolveCameraStart.PerformClick()
-        f.RevolveCameraStop.PerformClick()
+        ClickOnItsTab(f.RevolveCameraStart)
+        ClickOnItsTab(f.RevolveCameraStop)
         f.RotateCameraSimulateX.Text = "4" : f.RotateCameraSimulateY.Text = "-2" : f.RotateCameraSimulateSeconds.Text = "0.25"
-        f.RotateCameraSimulateStart.PerformClick()
-        f.RotateCameraSimulateStop.PerformClick()
-        f.ShowStatusbar.PerformClick()
-        f.HideStatusbar.PerformClick()
-        f.ShowSecurity.PerformClick()
+        ClickOnItsTab(f.RotateCameraSimulateStart)
+        ClickOnItsTab(f.RotateCameraSimulateStop)
+        ClickOnItsTab(f.ShowStatusbar)
+        ClickOnItsTab(f.HideStatusbar)
+        ClickOnItsTab(f.ShowSecurity)
         Dim lines = TraceLines()
         For Each expected In {"At3d_Set_Maya_Version ""2011""", "At3d_Set_DirectX_Frame_Prefix 1 ""F_""",
                               "At3d_Rename_Embedded_Textures ""null""", "At3d_Convert_3D_To_2D", "At3d_Set_White_For_UV_Layers",
@@ -174,7 +165,25 @@ Public Class SettingsTests
         f.Close()
     End Sub
 
-    Friend Shared Function AllOf(Of T As Control)(ByVal parent As Control) As List(Of T)
+End Class
+
+Friend Module SettingsTestHelper
+    ''' <summary>Shows the tab page that holds the control (a button on a hidden page does not
+    ''' click) and returns the control.</summary>
+    Friend Function OnItsTab(Of T As Control)(ByVal control As T) As T
+        Dim c As Control = control
+        While Not TypeOf c Is TabPage
+            c = c.Parent
+        End While
+        CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+        Return control
+    End Function
+
+    Friend Sub ClickOnItsTab(ByVal button As Button)
+        OnItsTab(button).PerformClick()
+    End Sub
+
+    Friend Function AllOf(Of T As Control)(ByVal parent As Control) As List(Of T)
         Dim found As New List(Of T)
         For Each c As Control In parent.Controls
             If TypeOf c Is T Then found.Add(CType(c, T))
@@ -182,4 +191,4 @@ Public Class SettingsTests
         Next
         Return found
     End Function
-End Class
+End Module

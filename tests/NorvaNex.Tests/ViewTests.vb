@@ -3,41 +3,40 @@ Public Class ViewTests
     <Fact>
     Public Sub CameraBoxesShowWhatTheLibraryHoldsAfterEachSetStepAndZoom()
         Dim f = ShowForm()
-        f.TabControl1.SelectedTab = f.TabPageView
         f.CameraXViewPoint.Text = "1" : f.CameraYViewPoint.Text = "2" : f.CameraZViewPoint.Text = "3"
-        f.SetCameraViewPoint.PerformClick()
-        f.SetCameraRotateSpeed1.PerformClick()
+        ClickOnItsTab(f.SetCameraViewPoint)
+        ClickOnItsTab(f.SetCameraRotateSpeed1)
         Assert.Equal("R1", f.CameraRotateSpeed.Text)
         f.CameraXAngle.Text = "10" : f.CameraYAngle.Text = "20" : f.CameraZAngle.Text = "30"
-        f.SetCameraAngles.PerformClick()
+        ClickOnItsTab(f.SetCameraAngles)
         f.CameraStepAngle.Text = "5"
-        f.SetCameraXAngle2.PerformClick()
-        f.SetCameraZAngle1.PerformClick()
+        ClickOnItsTab(f.SetCameraXAngle2)
+        ClickOnItsTab(f.SetCameraZAngle1)
         Assert.Equal({"15", "20", "25"}, {f.CameraXAngle.Text, f.CameraYAngle.Text, f.CameraZAngle.Text})
         f.CameraXPan.Text = "3" : f.CameraZPan.Text = "4"
-        f.SetCameraPan.PerformClick()
+        ClickOnItsTab(f.SetCameraPan)
         f.CameraStepPan.Text = "2"
-        f.SetCameraXPan1.PerformClick()
+        ClickOnItsTab(f.SetCameraXPan1)
         Assert.Equal({"1", "4"}, {f.CameraXPan.Text, f.CameraZPan.Text})
         f.CameraInitialDistance.Text = "20"
-        f.SetCameraInitialDistance.PerformClick()
+        ClickOnItsTab(f.SetCameraInitialDistance)
         f.CameraDistance.Text = "12"
-        f.SetCameraDistance.PerformClick()
-        f.SetCameraZoomSpeed2.PerformClick()
+        ClickOnItsTab(f.SetCameraDistance)
+        ClickOnItsTab(f.SetCameraZoomSpeed2)
         Assert.Equal("Z2", f.CameraZoomSpeed.Text)
-        f.ZoomIn.PerformClick()
-        f.GetCameraDistance.PerformClick()
+        ClickOnItsTab(f.ZoomIn)
+        ClickOnItsTab(f.GetCameraDistance)
         Assert.Equal("10", f.CameraDistance.Text)
-        f.ZoomOut.PerformClick() : f.ZoomOut.PerformClick()
-        f.GetCameraDistance.PerformClick()
+        ClickOnItsTab(f.ZoomOut) : ClickOnItsTab(f.ZoomOut)
+        ClickOnItsTab(f.GetCameraDistance)
         Assert.Equal("14", f.CameraDistance.Text)
         f.CameraFieldOfView.Text = "45"
-        f.SetCameraFieldOfView.PerformClick()
+        ClickOnItsTab(f.SetCameraFieldOfView)
         f.CameraStepFOV.Text = "5"
-        f.SetCameraFOV2.PerformClick()
+        ClickOnItsTab(f.SetCameraFOV2)
         Assert.Equal("50", f.CameraFieldOfView.Text)
         Assert.Equal({"1", "2", "3"}, {f.CameraXViewPoint.Text, f.CameraYViewPoint.Text, f.CameraZViewPoint.Text})
-        f.ZoomReset.PerformClick()
+        ClickOnItsTab(f.ZoomReset)
         Assert.Equal({"0", "0", "0"}, {f.CameraXViewPoint.Text, f.CameraYViewPoint.Text, f.CameraZViewPoint.Text})
         Assert.Equal({"0", "0", "0"}, {f.CameraXAngle.Text, f.CameraYAngle.Text, f.CameraZAngle.Text})
         Assert.Equal("20", f.CameraDistance.Text)
@@ -48,34 +47,76 @@ Public Class ViewTests
     <Fact>
     Public Sub SettingReplacesCameraValuesStepsAddToThemAndFieldOfViewStaysUnder180()
         Dim f = ShowForm()
-        f.TabControl1.SelectedTab = f.TabPageView
         f.CameraXAngle.Text = "10" : f.CameraYAngle.Text = "0" : f.CameraZAngle.Text = "0"
-        f.SetCameraAngles.PerformClick()
-        f.SetCameraAngles.PerformClick()
+        ClickOnItsTab(f.SetCameraAngles)
+        ClickOnItsTab(f.SetCameraAngles)
         Assert.Equal("10", f.CameraXAngle.Text)
         f.CameraXPan.Text = "7" : f.CameraZPan.Text = "0"
-        f.SetCameraPan.PerformClick()
+        ClickOnItsTab(f.SetCameraPan)
         f.CameraStepPan.Text = "2"
-        f.SetCameraXPan2.PerformClick() : f.SetCameraXPan2.PerformClick()
+        ClickOnItsTab(f.SetCameraXPan2) : ClickOnItsTab(f.SetCameraXPan2)
         Assert.Equal("11", f.CameraXPan.Text)
         f.CameraFieldOfView.Text = "178"
-        f.SetCameraFieldOfView.PerformClick()
+        ClickOnItsTab(f.SetCameraFieldOfView)
         f.CameraStepFOV.Text = "5"
-        f.SetCameraFOV2.PerformClick()
+        ClickOnItsTab(f.SetCameraFOV2)
         Assert.Equal("178", f.CameraFieldOfView.Text)
         f.CameraFieldOfView.Text = "0"
-        f.SetCameraFieldOfView.PerformClick()
-        f.GetCameraFieldOfView.PerformClick()
+        ClickOnItsTab(f.SetCameraFieldOfView)
+        ClickOnItsTab(f.GetCameraFieldOfView)
         Assert.Equal("178", f.CameraFieldOfView.Text)
         ' reversed zoom: Zoom In moves the camera away
         f.CameraDistance.Text = "12"
-        f.SetCameraDistance.PerformClick()
-        f.SetCameraZoomSpeed1.PerformClick()
+        ClickOnItsTab(f.SetCameraDistance)
+        ClickOnItsTab(f.SetCameraZoomSpeed1)
         f.ReverseZoomDirection.Checked = True
-        f.ZoomIn.PerformClick()
+        ClickOnItsTab(f.ZoomIn)
         f.ReverseZoomDirection.Checked = False
-        f.GetCameraDistance.PerformClick()
+        ClickOnItsTab(f.GetCameraDistance)
         Assert.Equal("13", f.CameraDistance.Text)
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ViewerRenderQuadStageAndBackgroundControlsReachTheLibraryAsTyped()
+        Dim dir = Path.Combine(Path.GetTempPath(), "view-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim stageImage = Path.Combine(dir, "stage.png"), backImage = Path.Combine(dir, "back.png")
+        File.WriteAllText(stageImage, "") : File.WriteAllText(backImage, "")
+        Dim f = ShowForm()
+        ClearTrace()
+        For Each b In {f.HideWindow, f.ShowWindow, f.SizeWindow2, f.MoveWindow2, f.OnTopYes, f.UseBBox, f.Parallel, f.XyzOn,
+                       f.DeleteQuads, f.ShowQuads, f.DepthBufferOn, f.InvertAllLayerTransparencies, f.MakeAllLayersOpaque,
+                       f.ViewTop, f.ViewShaded, f.ViewSolid, f.OglLightsMaterials}
+            ClickOnItsTab(b)
+        Next
+        f.RenderCombo.SelectedIndex = 6
+        f.CullBackFaces.Checked = Not f.CullBackFaces.Checked
+        f.UseFilmstrip.Checked = Not f.UseFilmstrip.Checked
+        f.DisplayStage.Checked = Not f.DisplayStage.Checked
+        f.DisplayBackgroundImage.Checked = Not f.DisplayBackgroundImage.Checked
+        f.TriQuadNormalAngle.Text = "7" : f.TriQuadEdgeAngle.Text = "120"
+        ClickOnItsTab(f.MakeQuads)
+        f.StageGridSpacing.Text = "2" : f.StageWidth.Text = "10" : f.StageDepth.Text = "8"
+        f.StageOriginX.Text = "1" : f.StageOriginY.Text = "-1"
+        ClickOnItsTab(f.ChangeStage)
+        ClickAnswering(OnItsTab(f.GetStageImage), stageImage)
+        ClickAnswering(OnItsTab(f.SelectBackgroundImage), backImage)
+        Dim lines = TraceLines()
+        For Each expected In {"At3d_Hide", "At3d_Show", "At3d_Size 350 250", "At3d_Position 10 40", "At3d_FormStyle 1",
+                              "At3d_UseWireframe 0", "At3d_ViewType 1", "At3d_PlaneIndicator 1", "At3d_WriteFlag 123 1",
+                              "At3d_DeleteQuads", "At3d_WriteFlag 44 1", "At3d_DrawWireframe", "At3d_WriteFlag 63 1",
+                              "At3d_Invert_All_Layer_Transparencies", "At3d_Make_All_Layers_Opaque",
+                              "At3d_ViewTop", "At3d_PaintShaded", "At3d_PaintSolid", "At3d_OglLightsMaterials",
+                              "At3d_WriteFlag 79 7", "At3d_WriteFlag 89 " & If(f.CullBackFaces.Checked, -1, 0),
+                              "At3d_WriteFlag 135 " & If(f.UseFilmstrip.Checked, 1, 0), "At3d_WriteFlag 236 " & If(f.DisplayStage.Checked, 1, 0),
+                              "At3d_WriteFlag 240 " & If(f.DisplayBackgroundImage.Checked, 1, 0),
+                              "At3d_SetTriQuadAngle 7", "At3d_SetTriQuadEdgeAngle 120", "At3d_MakeQuads",
+                              "At3d_SetStageGrid 2 10 8 1 -1", "At3d_SetStageImage """ & stageImage & """",
+                              "At3d_SetBackgroundImage """ & backImage & """"}
+            Assert.Contains(expected, lines)
+        Next
+        f.Close()
+        Directory.Delete(dir, True)
     End Sub
 End Class
