@@ -59,7 +59,7 @@ extern Layer **layers;
 extern int layerCount;
 
 Layer *store_find(const char *name);        /* NULL when no such layer */
-Layer *store_create(const char *name);      /* existing name: that layer */
+Layer *store_create(const char *name);      /* existing name: that layer; a new one has the default material */
 void store_clear(void);
 /* bounding box of all layers' mesh, 2D and cloud vertices: 0 when there are none */
 int store_bbox(double mn[3], double mx[3]);

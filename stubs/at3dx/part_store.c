@@ -18,6 +18,22 @@ static void layer_free(Layer *l)
     free(l);
 }
 
+/* ---- default material: new layers start from it ---- */
+static const int defI1[8] = {7, 0, 1, 1, 0, 0, 0, 0};           /* codes 100..107 */
+static const float defF1[16] = {0.2f, 0, 0.8f, 0, 0.1f, 0, 0, 0.5f, 0.3f, 0, 0, 1.0f, 30.0f, 0, 0, 0};
+static const float defF3[16][3] = {
+    {0, 0, 0}, {0.2f, 0.2f, 0.2f}, {0, 0, 0}, {0.8f, 0.8f, 0.8f}, {0, 0, 0}, {0.1f, 0.1f, 0.1f},
+    {0, 0, 0}, {0, 0, 0}, {0, 0, 0}, {0, 0, 0}, {0, 0, 0}, {0, 0, 0}, {0, 0, 0}, {0, 0, 0},
+    {0, 0, 0}, {0.8f, 0.8f, 0.8f},
+};
+
+static void set_default_material(Layer *l)
+{
+    memcpy(l->i1, defI1, sizeof l->i1);
+    memcpy(l->f1, defF1, sizeof l->f1);
+    memcpy(l->f3, defF3, sizeof l->f3);
+}
+
 Layer *store_create(const char *name)
 {
     Layer *l = store_find(name);
@@ -25,6 +41,7 @@ Layer *store_create(const char *name)
     l = calloc(1, sizeof(Layer));
     l->id = nextId++;
     snprintf(l->name, sizeof l->name, "%s", name);
+    set_default_material(l);
     layers = realloc(layers, (layerCount + 1) * sizeof(Layer *));
     layers[layerCount++] = l;
     return l;
@@ -75,3 +92,590 @@ int store_bbox(double mn[3], double mx[3])
         }
     return any;
 }
+
+static void store_remove(Layer *l)
+{
+    int i;
+    for (i = 0; i < layerCount && layers[i] != l; i++) ;
+    if (i == layerCount) return;
+    memmove(layers + i, layers + i + 1, (layerCount - i - 1) * sizeof(Layer *));
+    layerCount--;
+    layer_free(l);
+}
+
+/* the layer a caller's name buffer names; the name read goes to n for the trace */
+static Layer *lay(const unsigned char *p, char *n)
+{
+    rd(p, NAME_CAP, n);
+    return store_find(n);
+}
+
+/* " v0 v1 ..." of k numbers, for the trace */
+static const char *fmtf(const float *a, int k)
+{
+    static char bufs[2][512];
+    static int w;
+    char *buf = bufs[w ^= 1];
+    int i, n = 0;
+    buf[0] = 0;
+    for (i = 0; i < k; i++) n += snprintf(buf + n, sizeof bufs[0] - n, " %g", a[i]);
+    return buf;
+}
+
+static const char *fmtd(const double *a, int k)
+{
+    static char bufs[2][256];
+    static int w;
+    char *buf = bufs[w ^= 1];
+    int i, n = 0;
+    buf[0] = 0;
+    for (i = 0; i < k; i++) n += snprintf(buf + n, sizeof bufs[0] - n, " %g", a[i]);
+    return buf;
+}
+
+static const char *fmti(const int *a, int k)
+{
+    static char bufs[2][128];
+    static int w;
+    char *buf = bufs[w ^= 1];
+    int i, n = 0;
+    buf[0] = 0;
+    for (i = 0; i < k; i++) n += snprintf(buf + n, sizeof bufs[0] - n, " %d", a[i]);
+    return buf;
+}
+
+/* ---- layers ---- */
+EXPORT void At3d_Clear(void)
+{
+    trace("At3d_Clear");
+    store_clear();
+}
+
+EXPORT int At3d_CheckName(unsigned char *name)
+{
+    char n[NAME_CAP + 1];
+    int i, k;
+    rd(name, NAME_CAP, n);
+    k = (int)strlen(n);
+    for (i = 0; i < k; i++)
+        if (name[i] == ' ') name[i] = '_';
+    trace("At3d_CheckName \"%s\" -> \"%.*s\"", n, k, (char *)name);
+    return 1;
+}
+
+EXPORT int At3d_LayerCount(void)
+{
+    trace("At3d_LayerCount -> %d", layerCount);
+    return layerCount;
+}
+
+/* cursor 0 = the first layer; a layer's id = the one after it; 0 and "" after the last */
+EXPORT int At3d_GetNextLayer(int layer, unsigned char *layerName)
+{
+    int i = 0;
+    if (layer != 0) {
+        for (i = 0; i < layerCount && layers[i]->id != layer; i++) ;
+        i++;
+    }
+    if (i >= layerCount) {
+        wr(layerName, 80, "");
+        trace("At3d_GetNextLayer %d -> 0", layer);
+        return 0;
+    }
+    wr(layerName, 80, layers[i]->name);
+    trace("At3d_GetNextLayer %d -> %d \"%s\"", layer, layers[i]->id, layers[i]->name);
+    return layers[i]->id;
+}
+
+EXPORT int At3d_CreateLayer(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1];
+    Layer *l;
+    rd(layerName, NAME_CAP, n);
+    l = store_create(n);
+    trace("At3d_CreateLayer \"%s\" -> %d", n, l->id);
+    return l->id;
+}
+
+EXPORT int At3d_DeleteLayer(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    if (l) store_remove(l);
+    trace("At3d_DeleteLayer \"%s\" -> %d", n, l != NULL);
+    return l != NULL;
+}
+
+EXPORT int At3d_SetLayerTransform(unsigned char *layerName, float *arrayPtr)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    if (l) memcpy(l->transform, arrayPtr, sizeof l->transform);
+    trace("At3d_SetLayerTransform \"%s\"%s -> %d", n, fmtf(arrayPtr, 16), l != NULL);
+    return l != NULL;
+}
+
+EXPORT int At3d_GetLayerParent(unsigned char *layerName, unsigned char *parentName)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    wr(parentName, 80, l ? l->parent : "");
+    trace("At3d_GetLayerParent \"%s\" -> %d \"%s\"", n, l != NULL, l ? l->parent : "");
+    return l != NULL;
+}
+
+EXPORT int At3d_SetLayerParent(unsigned char *layerName, unsigned char *parentName)
+{
+    char n[NAME_CAP + 1], p[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    rd(parentName, NAME_CAP, p);
+    if (l) strcpy(l->parent, p);
+    trace("At3d_SetLayerParent \"%s\" \"%s\" -> %d", n, p, l != NULL);
+    return l != NULL;
+}
+
+EXPORT int At3d_GetLayerPivotPoint(unsigned char *layerName, double *arrayPtr)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    if (l) memcpy(arrayPtr, l->pivot, sizeof l->pivot);
+    trace("At3d_GetLayerPivotPoint \"%s\" -> %d%s", n, l != NULL, l ? fmtd(l->pivot, 3) : "");
+    return l != NULL;
+}
+
+EXPORT int At3d_SetLayerPivotPoint(unsigned char *layerName, double *arrayPtr)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    if (l) memcpy(l->pivot, arrayPtr, sizeof l->pivot);
+    trace("At3d_SetLayerPivotPoint \"%s\"%s -> %d", n, fmtd(arrayPtr, 3), l != NULL);
+    return l != NULL;
+}
+
+EXPORT void At3d_TransferDone(void) { trace("At3d_TransferDone"); }
+EXPORT int At3d_TransferFrom_Start(int typeFlag)
+{
+    trace("At3d_TransferFrom_Start %d -> %d", typeFlag, typeFlag);
+    return typeFlag;
+}
+EXPORT void At3d_TransferFrom_Stop(void) { trace("At3d_TransferFrom_Stop"); }
+
+/* counts: cloud vertices, 2D vertices, mesh vertices, 2D edges, triangles; then
+ * min x, max x, min y, max y, min z, max z */
+EXPORT int At3d_Get_Layer_MinMax(unsigned char *layerName, int *countsArrayPtr, double *minMaxArrayPtr)
+{
+    char n[NAME_CAP + 1];
+    double mn[3] = {0, 0, 0}, mx[3] = {0, 0, 0};
+    int k;
+    Layer *l = lay(layerName, n);
+    if (!l) {
+        trace("At3d_Get_Layer_MinMax \"%s\" -> 0", n);
+        return 0;
+    }
+    countsArrayPtr[0] = l->nc;
+    countsArrayPtr[1] = l->nv2;
+    countsArrayPtr[2] = l->nv;
+    countsArrayPtr[3] = l->ne2;
+    countsArrayPtr[4] = l->nf;
+    if (!layer_bbox(l, mn, mx)) memset(mn, 0, sizeof mn), memset(mx, 0, sizeof mx);
+    for (k = 0; k < 3; k++) {
+        minMaxArrayPtr[2 * k] = mn[k];
+        minMaxArrayPtr[2 * k + 1] = mx[k];
+    }
+    trace("At3d_Get_Layer_MinMax \"%s\" -> 1%s%s", n, fmti(countsArrayPtr, 5), fmtd(minMaxArrayPtr, 6));
+    return 1;
+}
+
+/* ---- vertices: kind 0 mesh, 1 2D, 2 cloud; 3 doubles a vertex ---- */
+static int *vx_n(Layer *l, int kind) { return kind == 0 ? &l->nv : kind == 1 ? &l->nv2 : &l->nc; }
+static double **vx_a(Layer *l, int kind) { return kind == 0 ? &l->v : kind == 1 ? &l->v2 : &l->c; }
+
+static int vx_count(const char *fn, unsigned char *name, int kind)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int c = l ? *vx_n(l, kind) : 0;
+    trace("%s \"%s\" -> %d", fn, n, c);
+    return c;
+}
+
+static int vx_alloc(const char *fn, unsigned char *name, int kind, int count)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int ok = l && count >= 0;
+    if (ok) {
+        double **a = vx_a(l, kind);
+        free(*a);
+        *a = count ? calloc(count * 3, sizeof(double)) : NULL;
+        *vx_n(l, kind) = count;
+        if (kind == 1) { free(l->e2); l->e2 = NULL; l->ne2 = 0; }
+    }
+    trace("%s \"%s\" %d -> %d", fn, n, count, ok);
+    return ok;
+}
+
+/* one vertex (pos >= 0) or the first count (pos < 0), from doubles d or floats f */
+static int vx_set(const char *fn, int pos, unsigned char *name, int kind, int count, const double *d, const float *f)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int i, first = pos < 0 ? 0 : pos, ok = l && first >= 0 && count >= 0 && first + count <= *vx_n(l, kind);
+    if (ok)
+        for (i = 0; i < 3 * count; i++) (*vx_a(l, kind))[3 * first + i] = d ? d[i] : f[i];
+    if (pos < 0) trace("%s \"%s\" %d -> %d", fn, n, count, ok);
+    else trace("%s %d \"%s\"%s -> %d", fn, pos, n, d ? fmtd(d, 3) : fmtf(f, 3), ok);
+    return ok;
+}
+
+static int vx_get(const char *fn, int pos, unsigned char *name, int kind, int count, double *d, float *f)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int i, first = pos < 0 ? 0 : pos, ok = l && first >= 0 && count >= 0 && first + count <= *vx_n(l, kind);
+    if (ok)
+        for (i = 0; i < 3 * count; i++) {
+            double x = (*vx_a(l, kind))[3 * first + i];
+            if (d) d[i] = x; else f[i] = (float)x;
+        }
+    if (pos < 0) trace("%s \"%s\" %d -> %d", fn, n, count, ok);
+    else trace("%s %d \"%s\" -> %d%s", fn, pos, n, ok, !ok ? "" : d ? fmtd(d, 3) : fmtf(f, 3));
+    return ok;
+}
+
+EXPORT int At3d_VertexCount(unsigned char *n) { return vx_count(__func__, n, 0); }
+EXPORT int At3d_2DVertexCount(unsigned char *n) { return vx_count(__func__, n, 1); }
+EXPORT int At3d_CloudVertexCount(unsigned char *n) { return vx_count(__func__, n, 2); }
+EXPORT int At3d_AllocVertexs(unsigned char *n, int c) { return vx_alloc(__func__, n, 0, c); }
+EXPORT int At3d_2DAllocVertexs(unsigned char *n, int c) { return vx_alloc(__func__, n, 1, c); }
+EXPORT int At3d_CloudAllocVertexs(unsigned char *n, int c) { return vx_alloc(__func__, n, 2, c); }
+
+EXPORT int At3d_SetVertex(int i, unsigned char *n, double *p) { return vx_set(__func__, i, n, 0, 1, p, NULL); }
+EXPORT int At3d_SetFloatVertex(int i, unsigned char *n, float *p) { return vx_set(__func__, i, n, 0, 1, NULL, p); }
+EXPORT int At3d_SetAllVertices(unsigned char *n, int c, double *p) { return vx_set(__func__, -1, n, 0, c, p, NULL); }
+EXPORT int At3d_SetAllFloatVertices(unsigned char *n, int c, float *p) { return vx_set(__func__, -1, n, 0, c, NULL, p); }
+EXPORT int At3d_2DSetVertex(int i, unsigned char *n, double *p) { return vx_set(__func__, i, n, 1, 1, p, NULL); }
+EXPORT int At3d_2DSetFloatVertex(int i, unsigned char *n, float *p) { return vx_set(__func__, i, n, 1, 1, NULL, p); }
+EXPORT int At3d_2DSetAllVertices(unsigned char *n, int c, double *p) { return vx_set(__func__, -1, n, 1, c, p, NULL); }
+EXPORT int At3d_2DSetAllFloatVertices(unsigned char *n, int c, float *p) { return vx_set(__func__, -1, n, 1, c, NULL, p); }
+EXPORT int At3d_CloudSetVertex(int i, unsigned char *n, double *p) { return vx_set(__func__, i, n, 2, 1, p, NULL); }
+EXPORT int At3d_CloudSetFloatVertex(int i, unsigned char *n, float *p) { return vx_set(__func__, i, n, 2, 1, NULL, p); }
+EXPORT int At3d_CloudSetAllVertices(unsigned char *n, int c, double *p) { return vx_set(__func__, -1, n, 2, c, p, NULL); }
+EXPORT int At3d_CloudSetAllFloatVertices(unsigned char *n, int c, float *p) { return vx_set(__func__, -1, n, 2, c, NULL, p); }
+
+EXPORT int At3d_GetVertex(int i, unsigned char *n, double *p) { return vx_get(__func__, i, n, 0, 1, p, NULL); }
+EXPORT int At3d_GetFloatVertex(int i, unsigned char *n, float *p) { return vx_get(__func__, i, n, 0, 1, NULL, p); }
+EXPORT int At3d_GetAllVertices(unsigned char *n, int c, double *p) { return vx_get(__func__, -1, n, 0, c, p, NULL); }
+EXPORT int At3d_GetAllFloatVertices(unsigned char *n, int c, float *p) { return vx_get(__func__, -1, n, 0, c, NULL, p); }
+EXPORT int At3d_2DGetVertex(int i, unsigned char *n, double *p) { return vx_get(__func__, i, n, 1, 1, p, NULL); }
+EXPORT int At3d_2DGetFloatVertex(int i, unsigned char *n, float *p) { return vx_get(__func__, i, n, 1, 1, NULL, p); }
+EXPORT int At3d_2DGetAllVertices(unsigned char *n, int c, double *p) { return vx_get(__func__, -1, n, 1, c, p, NULL); }
+EXPORT int At3d_2DGetAllFloatVertices(unsigned char *n, int c, float *p) { return vx_get(__func__, -1, n, 1, c, NULL, p); }
+EXPORT int At3d_CloudGetVertex(int i, unsigned char *n, double *p) { return vx_get(__func__, i, n, 2, 1, p, NULL); }
+EXPORT int At3d_CloudGetFloatVertex(int i, unsigned char *n, float *p) { return vx_get(__func__, i, n, 2, 1, NULL, p); }
+EXPORT int At3d_CloudGetAllVertices(unsigned char *n, int c, double *p) { return vx_get(__func__, -1, n, 2, c, p, NULL); }
+EXPORT int At3d_CloudGetAllFloatVertices(unsigned char *n, int c, float *p) { return vx_get(__func__, -1, n, 2, c, NULL, p); }
+
+/* ---- faces (3 indices) and 2D edges (2 indices) ---- */
+static int ix_count(const char *fn, unsigned char *name, int edges)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int c = l ? (edges ? l->ne2 : l->nf) : 0;
+    trace("%s \"%s\" -> %d", fn, n, c);
+    return c;
+}
+
+static int ix_alloc(const char *fn, unsigned char *name, int edges, int count)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int ok = l && count >= 0;
+    if (ok && edges) {
+        free(l->e2);
+        l->e2 = count ? calloc(count * 2, sizeof(int)) : NULL;
+        l->ne2 = count;
+    } else if (ok) {
+        free(l->f); free(l->uv); free(l->vnorm); free(l->vcolor); free(l->fcolor); free(l->flayer);
+        l->uv = l->vnorm = l->vcolor = l->fcolor = NULL;
+        l->flayer = NULL;
+        l->f = count ? calloc(count * 3, sizeof(int)) : NULL;
+        l->nf = count;
+    }
+    trace("%s \"%s\" %d -> %d", fn, n, count, ok);
+    return ok;
+}
+
+/* one (pos >= 0) or the first count (pos < 0) faces or edges, into (get) or from the caller */
+static int ix_io(const char *fn, int pos, unsigned char *name, int edges, int count, int *p, int get)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int k = edges ? 2 : 3, first = pos < 0 ? 0 : pos;
+    int ok = l && first >= 0 && count >= 0 && first + count <= (edges ? l->ne2 : l->nf);
+    if (ok) {
+        int *a = (edges ? l->e2 : l->f) + k * first;
+        if (get) memcpy(p, a, k * count * sizeof(int));
+        else memcpy(a, p, k * count * sizeof(int));
+    }
+    if (pos < 0) trace("%s \"%s\" %d -> %d", fn, n, count, ok);
+    else if (get) trace("%s %d \"%s\" -> %d%s", fn, pos, n, ok, ok ? fmti(p, k) : "");
+    else trace("%s %d \"%s\"%s -> %d", fn, pos, n, fmti(p, k), ok);
+    return ok;
+}
+
+EXPORT int At3d_FaceCount(unsigned char *n) { return ix_count(__func__, n, 0); }
+EXPORT int At3d_2DEdgeCount(unsigned char *n) { return ix_count(__func__, n, 1); }
+EXPORT int At3d_AllocFaces(unsigned char *n, int c) { return ix_alloc(__func__, n, 0, c); }
+EXPORT int At3d_2DAllocEdges(unsigned char *n, int c) { return ix_alloc(__func__, n, 1, c); }
+EXPORT int At3d_GetFace(int i, unsigned char *n, int *p) { return ix_io(__func__, i, n, 0, 1, p, 1); }
+EXPORT int At3d_GetAllFaces(unsigned char *n, int c, int *p) { return ix_io(__func__, -1, n, 0, c, p, 1); }
+EXPORT int At3d_SetFace(int i, unsigned char *n, int *p) { return ix_io(__func__, i, n, 0, 1, p, 0); }
+EXPORT int At3d_SetAllFaces(unsigned char *n, int c, int *p) { return ix_io(__func__, -1, n, 0, c, p, 0); }
+EXPORT int At3d_2DGetEdge(int i, unsigned char *n, int *p) { return ix_io(__func__, i, n, 1, 1, p, 1); }
+EXPORT int At3d_2DGetAllEdges(unsigned char *n, int c, int *p) { return ix_io(__func__, -1, n, 1, c, p, 1); }
+EXPORT int At3d_2DSetEdge(int i, unsigned char *n, int *p) { return ix_io(__func__, i, n, 1, 1, p, 0); }
+EXPORT int At3d_2DSetAllEdges(unsigned char *n, int c, int *p) { return ix_io(__func__, -1, n, 1, c, p, 0); }
+
+/* ---- per-face data: kind 0 uv (6 floats), 1 vertex normals (9), 2 vertex colours (12),
+ * 3 face colour (3) ---- */
+static const int pfK[4] = {6, 9, 12, 3};
+static float **pf_a(Layer *l, int kind)
+{
+    return kind == 0 ? &l->uv : kind == 1 ? &l->vnorm : kind == 2 ? &l->vcolor : &l->fcolor;
+}
+
+/* present: 0 for a layer without faces */
+static int pf_present(const char *fn, unsigned char *name, int kind)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int r = l && l->nf > 0 && *pf_a(l, kind) != NULL;
+    trace("%s \"%s\" -> %d", fn, n, r);
+    return r;
+}
+
+/* one face (pos >= 0) or the first count (pos < 0); set allocates the data on first use.
+ * flip (normals only, -1 elsewhere) is recorded; normals go as given. */
+static int pf_io(const char *fn, int pos, unsigned char *name, int kind, int count, float *p, int get, int flip)
+{
+    char n[NAME_CAP + 1], fl[16] = "";
+    Layer *l = lay(name, n);
+    int k = pfK[kind], first = pos < 0 ? 0 : pos;
+    int ok = l && first >= 0 && count >= 0 && first + count <= l->nf && (!get || *pf_a(l, kind));
+    if (ok) {
+        float **a = pf_a(l, kind);
+        if (!*a) *a = calloc(l->nf * k, sizeof(float));
+        if (get) memcpy(p, *a + k * first, k * count * sizeof(float));
+        else memcpy(*a + k * first, p, k * count * sizeof(float));
+    }
+    if (flip >= 0) snprintf(fl, sizeof fl, " %d", flip);
+    if (pos < 0) trace("%s \"%s\" %d%s -> %d", fn, n, count, fl, ok);
+    else if (get) trace("%s %d \"%s\"%s -> %d%s", fn, pos, n, fl, ok, ok ? fmtf(p, k) : "");
+    else trace("%s %d \"%s\"%s%s -> %d", fn, pos, n, fmtf(p, k), fl, ok);
+    return ok;
+}
+
+EXPORT int At3d_UVPresent(unsigned char *n) { return pf_present(__func__, n, 0); }
+EXPORT int At3d_VertNormPresent(unsigned char *n) { return pf_present(__func__, n, 1); }
+EXPORT int At3d_VertColorPresent(unsigned char *n) { return pf_present(__func__, n, 2); }
+EXPORT int At3d_GetUV_Face(int i, unsigned char *n, float *p) { return pf_io(__func__, i, n, 0, 1, p, 1, -1); }
+EXPORT int At3d_GetUV_AllFaces(unsigned char *n, int c, float *p) { return pf_io(__func__, -1, n, 0, c, p, 1, -1); }
+EXPORT int At3d_SetUV_Face(int i, unsigned char *n, float *p) { return pf_io(__func__, i, n, 0, 1, p, 0, -1); }
+EXPORT int At3d_SetUV_AllFaces(unsigned char *n, int c, float *p) { return pf_io(__func__, -1, n, 0, c, p, 0, -1); }
+EXPORT int At3d_GetVertColor_Face(int i, unsigned char *n, float *p) { return pf_io(__func__, i, n, 2, 1, p, 1, -1); }
+EXPORT int At3d_GetVertColor_AllFaces(unsigned char *n, int c, float *p) { return pf_io(__func__, -1, n, 2, c, p, 1, -1); }
+EXPORT int At3d_SetVertColor_Face(int i, unsigned char *n, float *p) { return pf_io(__func__, i, n, 2, 1, p, 0, -1); }
+EXPORT int At3d_SetVertColor_AllFaces(unsigned char *n, int c, float *p) { return pf_io(__func__, -1, n, 2, c, p, 0, -1); }
+EXPORT int At3d_GetFaceColor(int i, unsigned char *n, float *p) { return pf_io(__func__, i, n, 3, 1, p, 1, -1); }
+EXPORT int At3d_GetAllFaceColors(unsigned char *n, int c, float *p) { return pf_io(__func__, -1, n, 3, c, p, 1, -1); }
+EXPORT int At3d_SetFaceColor(int i, unsigned char *n, float *p) { return pf_io(__func__, i, n, 3, 1, p, 0, -1); }
+EXPORT int At3d_SetAllFaceColors(unsigned char *n, int c, float *p) { return pf_io(__func__, -1, n, 3, c, p, 0, -1); }
+EXPORT int At3d_GetVertNorm_Face(int i, unsigned char *n, float *p, int f) { return pf_io(__func__, i, n, 1, 1, p, 1, f); }
+EXPORT int At3d_GetVertNorm_AllFaces(unsigned char *n, int c, float *p, int f) { return pf_io(__func__, -1, n, 1, c, p, 1, f); }
+EXPORT int At3d_SetVertNorm_Face(int i, unsigned char *n, float *p, int f) { return pf_io(__func__, i, n, 1, 1, p, 0, f); }
+EXPORT int At3d_SetVertNorm_AllFaces(unsigned char *n, int c, float *p, int f) { return pf_io(__func__, -1, n, 1, c, p, 0, f); }
+
+/* ---- the _Array forms, derived from the per-face data: one entry per face corner, so
+ * face i uses entries 3i, 3i+1, 3i+2 ---- */
+static int ar_count(const char *fn, unsigned char *name, int kind)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int c = l && l->nf > 0 && (kind < 0 || *pf_a(l, kind)) ? 3 * l->nf : 0;
+    trace("%s \"%s\" -> %d", fn, n, c);
+    return c;
+}
+
+/* the first count entries of kind's data (uv 2, normal 3, colour 4 floats an entry) */
+static int ar_get(const char *fn, unsigned char *name, int kind, int count, float *p, int flip)
+{
+    char n[NAME_CAP + 1], fl[16] = "";
+    Layer *l = lay(name, n);
+    int ok = l && *pf_a(l, kind) && count >= 0 && count <= 3 * l->nf;
+    if (ok) memcpy(p, *pf_a(l, kind), count * pfK[kind] / 3 * sizeof(float));
+    if (flip >= 0) snprintf(fl, sizeof fl, " %d", flip);
+    trace("%s \"%s\" %d%s -> %d", fn, n, count, fl, ok);
+    return ok;
+}
+
+/* entry indices of one face (pos >= 0) or of the first count faces (pos < 0) */
+static int ar_face(const char *fn, int pos, unsigned char *name, int count, int *p)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int i, first = pos < 0 ? 0 : pos, ok = l && first >= 0 && count >= 0 && first + count <= l->nf;
+    if (ok)
+        for (i = 0; i < 3 * count; i++) p[i] = 3 * first + i;
+    if (pos < 0) trace("%s \"%s\" %d -> %d", fn, n, count, ok);
+    else trace("%s %d \"%s\" -> %d%s", fn, pos, n, ok, ok ? fmti(p, 3) : "");
+    return ok;
+}
+
+EXPORT int At3d_UV_Array_Count(unsigned char *n) { return ar_count(__func__, n, 0); }
+EXPORT int At3d_VertNorm_Array_Count(unsigned char *n) { return ar_count(__func__, n, 1); }
+EXPORT int At3d_VertColor_Array_Count(unsigned char *n) { return ar_count(__func__, n, 2); }
+EXPORT int At3d_XYZ_UV_Array_Count(unsigned char *n) { return ar_count(__func__, n, -1); }
+EXPORT int At3d_GetUV_Array(unsigned char *n, int c, float *p) { return ar_get(__func__, n, 0, c, p, -1); }
+EXPORT int At3d_GetVertNorm_Array(unsigned char *n, int c, float *p, int f) { return ar_get(__func__, n, 1, c, p, f); }
+EXPORT int At3d_GetVertColor_Array(unsigned char *n, int c, float *p) { return ar_get(__func__, n, 2, c, p, -1); }
+EXPORT int At3d_GetUV_Array_Face(int i, unsigned char *n, int *p) { return ar_face(__func__, i, n, 1, p); }
+EXPORT int At3d_GetUV_Array_AllFaces(unsigned char *n, int c, int *p) { return ar_face(__func__, -1, n, c, p); }
+EXPORT int At3d_GetVertNorm_Array_Face(int i, unsigned char *n, int *p) { return ar_face(__func__, i, n, 1, p); }
+EXPORT int At3d_GetVertNorm_Array_AllFaces(unsigned char *n, int c, int *p) { return ar_face(__func__, -1, n, c, p); }
+EXPORT int At3d_GetVertColor_Array_Face(int i, unsigned char *n, int *p) { return ar_face(__func__, i, n, 1, p); }
+EXPORT int At3d_GetVertColor_Array_AllFaces(unsigned char *n, int c, int *p) { return ar_face(__func__, -1, n, c, p); }
+EXPORT int At3d_GetXYZ_UV_Array_Face(int i, unsigned char *n, int *p) { return ar_face(__func__, i, n, 1, p); }
+EXPORT int At3d_GetXYZ_UV_Array_AllFaces(unsigned char *n, int c, int *p) { return ar_face(__func__, -1, n, c, p); }
+
+/* entry pos: the corner's vertex and its uv (0, 0 without uv) */
+static int xyzuv_get(const char *fn, int pos, unsigned char *name, double *d, float *f, float *uv)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int k, ok = l && pos >= 0 && pos < 3 * l->nf && l->f[pos] >= 0 && l->f[pos] < l->nv;
+    if (ok) {
+        for (k = 0; k < 3; k++) {
+            double x = l->v[3 * l->f[pos] + k];
+            if (d) d[k] = x; else f[k] = (float)x;
+        }
+        uv[0] = l->uv ? l->uv[2 * pos] : 0;
+        uv[1] = l->uv ? l->uv[2 * pos + 1] : 0;
+        trace("%s %d \"%s\" -> 1%s%s", fn, pos, n, d ? fmtd(d, 3) : fmtf(f, 3), fmtf(uv, 2));
+    } else trace("%s %d \"%s\" -> 0", fn, pos, n);
+    return ok;
+}
+
+EXPORT int At3d_GetXYZ_UV_Array(int i, unsigned char *n, double *xyz, float *uv) { return xyzuv_get(__func__, i, n, xyz, NULL, uv); }
+EXPORT int At3d_GetFloatXYZ_UV_Array(int i, unsigned char *n, float *xyz, float *uv) { return xyzuv_get(__func__, i, n, NULL, xyz, uv); }
+
+/* ---- materials: I1 codes 100..107, F1 and F3 codes 0..15 ---- */
+EXPORT int At3d_GetDefaultMaterial_I1(int flagType, int *valuePtr)
+{
+    int ok = flagType >= 100 && flagType < 108;
+    if (ok) *valuePtr = defI1[flagType - 100];
+    trace("At3d_GetDefaultMaterial_I1 %d -> %d %d", flagType, ok, ok ? *valuePtr : 0);
+    return ok;
+}
+
+EXPORT int At3d_GetDefaultMaterial_F1(int flagType, float *valuePtr)
+{
+    int ok = flagType >= 0 && flagType < 16;
+    if (ok) *valuePtr = defF1[flagType];
+    trace("At3d_GetDefaultMaterial_F1 %d -> %d %g", flagType, ok, ok ? *valuePtr : 0);
+    return ok;
+}
+
+EXPORT int At3d_GetDefaultMaterial_F3(int flagType, float *arrayPtr)
+{
+    int ok = flagType >= 0 && flagType < 16;
+    if (ok) memcpy(arrayPtr, defF3[flagType], 3 * sizeof(float));
+    trace("At3d_GetDefaultMaterial_F3 %d -> %d%s", flagType, ok, ok ? fmtf(arrayPtr, 3) : "");
+    return ok;
+}
+
+EXPORT int At3d_GetMaterial_I1(unsigned char *layerName, int flagType, int *valuePtr)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    int ok = l && flagType >= 100 && flagType < 108;
+    if (ok) *valuePtr = l->i1[flagType - 100];
+    trace("At3d_GetMaterial_I1 \"%s\" %d -> %d %d", n, flagType, ok, ok ? *valuePtr : 0);
+    return ok;
+}
+
+EXPORT int At3d_SetMaterial_I1(unsigned char *layerName, int flagType, int flagValue)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    int ok = l && flagType >= 100 && flagType < 108;
+    if (ok) l->i1[flagType - 100] = flagValue;
+    trace("At3d_SetMaterial_I1 \"%s\" %d %d -> %d", n, flagType, flagValue, ok);
+    return ok;
+}
+
+EXPORT int At3d_GetMaterial_F1(unsigned char *layerName, int flagType, float *valuePtr)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    int ok = l && flagType >= 0 && flagType < 16;
+    if (ok) *valuePtr = l->f1[flagType];
+    trace("At3d_GetMaterial_F1 \"%s\" %d -> %d %g", n, flagType, ok, ok ? *valuePtr : 0);
+    return ok;
+}
+
+EXPORT int At3d_SetMaterial_F1(unsigned char *layerName, int flagType, float flagValue)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    int ok = l && flagType >= 0 && flagType < 16;
+    if (ok) l->f1[flagType] = flagValue;
+    trace("At3d_SetMaterial_F1 \"%s\" %d %g -> %d", n, flagType, flagValue, ok);
+    return ok;
+}
+
+EXPORT int At3d_GetMaterial_F3(unsigned char *layerName, int flagType, float *arrayPtr)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    int ok = l && flagType >= 0 && flagType < 16;
+    if (ok) memcpy(arrayPtr, l->f3[flagType], 3 * sizeof(float));
+    trace("At3d_GetMaterial_F3 \"%s\" %d -> %d%s", n, flagType, ok, ok ? fmtf(arrayPtr, 3) : "");
+    return ok;
+}
+
+EXPORT int At3d_SetMaterial_F3(unsigned char *layerName, int flagType, float *arrayPtr)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    int ok = l && flagType >= 0 && flagType < 16;
+    if (ok) memcpy(l->f3[flagType], arrayPtr, 3 * sizeof(float));
+    trace("At3d_SetMaterial_F3 \"%s\" %d%s -> %d", n, flagType, fmtf(arrayPtr, 3), ok);
+    return ok;
+}
+
+/* texture (mask = 0) or mask name: "" when none */
+static int tex_get(const char *fn, unsigned char *name, unsigned char *out, int mask)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    const char *t = l ? (mask ? l->mask : l->texture) : "";
+    wr(out, 260, t);
+    trace("%s \"%s\" -> %d \"%s\"", fn, n, l != NULL, t);
+    return l != NULL;
+}
+
+static int tex_set(const char *fn, unsigned char *name, unsigned char *in, int mask)
+{
+    char n[NAME_CAP + 1], t[PATH_CAP + 1];
+    Layer *l = lay(name, n);
+    rd(in, PATH_CAP, t);
+    if (l) strcpy(mask ? l->mask : l->texture, t);
+    trace("%s \"%s\" \"%s\" -> %d", fn, n, t, l != NULL);
+    return l != NULL;
+}
+
+EXPORT int At3d_GetTextureName(unsigned char *n, unsigned char *t) { return tex_get(__func__, n, t, 0); }
+EXPORT int At3d_SetTextureName(unsigned char *n, unsigned char *t) { return tex_set(__func__, n, t, 0); }
+EXPORT int At3d_GetMaskName(unsigned char *n, unsigned char *t) { return tex_get(__func__, n, t, 1); }
+EXPORT int At3d_SetMaskName(unsigned char *n, unsigned char *t) { return tex_set(__func__, n, t, 1); }
