@@ -330,7 +330,7 @@ Partial Public Class CAt3dData
         Dim pp(2) As Double
 
 
-        pp(0) = pp(1) = pp(2) = 0.01
+        pp(0) = 0.01 : pp(1) = 0.01 : pp(2) = 0.01
 
         Call At3d_MergeVertices(0, pp)
     End Sub
