@@ -679,3 +679,511 @@ EXPORT int At3d_GetTextureName(unsigned char *n, unsigned char *t) { return tex_
 EXPORT int At3d_SetTextureName(unsigned char *n, unsigned char *t) { return tex_set(__func__, n, t, 0); }
 EXPORT int At3d_GetMaskName(unsigned char *n, unsigned char *t) { return tex_get(__func__, n, t, 1); }
 EXPORT int At3d_SetMaskName(unsigned char *n, unsigned char *t) { return tex_set(__func__, n, t, 1); }
+
+/* ---- merging and splitting ---- */
+/* grow a per-face array from oldn to newn faces of k values, zero-filled; NULL stays NULL
+ * unless force */
+static void *pf_grow(void *a, int oldn, int newn, int size, int force)
+{
+    if (!a && !force) return NULL;
+    a = realloc(a, newn * size);
+    if (!a) return NULL;
+    memset((char *)a + oldn * size, 0, (newn - oldn) * size);
+    return a;
+}
+
+/* append to dst the faces of src with sel[i] set (all when sel is NULL) and the vertices they
+ * use (all vertices when sel is NULL), re-indexed, with their per-face data */
+static void take_faces(Layer *dst, const Layer *src, const char *sel)
+{
+    int *map = malloc((src->nv + 1) * sizeof(int));
+    int i, k, nv = 0, nf = 0, f0 = dst->nf;
+    for (i = 0; i < src->nv; i++) map[i] = sel ? -1 : nv++;
+    for (i = 0; i < src->nf; i++)
+        if (!sel || sel[i]) {
+            nf++;
+            for (k = 0; k < 3; k++) {
+                int v = src->f[3 * i + k];
+                if (v >= 0 && v < src->nv && map[v] < 0) map[v] = nv++;
+            }
+        }
+    dst->v = realloc(dst->v, (dst->nv + nv + 1) * 3 * sizeof(double));
+    for (i = 0; i < src->nv; i++)
+        if (map[i] >= 0) memcpy(dst->v + 3 * (dst->nv + map[i]), src->v + 3 * i, 3 * sizeof(double));
+    dst->f = realloc(dst->f, (f0 + nf + 1) * 3 * sizeof(int));
+    for (k = 0; k < 4; k++)
+        *pf_a(dst, k) = pf_grow(*pf_a(dst, k), f0, f0 + nf, pfK[k] * sizeof(float), *pf_a((Layer *)src, k) != NULL);
+    dst->flayer = pf_grow(dst->flayer, f0, f0 + nf, sizeof(int), src->flayer != NULL);
+    for (i = 0, nf = f0; i < src->nf; i++)
+        if (!sel || sel[i]) {
+            for (k = 0; k < 3; k++) {
+                int v = src->f[3 * i + k];
+                dst->f[3 * nf + k] = v >= 0 && v < src->nv ? dst->nv + map[v] : 0;
+            }
+            for (k = 0; k < 4; k++)
+                if (*pf_a((Layer *)src, k))
+                    memcpy(*pf_a(dst, k) + pfK[k] * nf, *pf_a((Layer *)src, k) + pfK[k] * i, pfK[k] * sizeof(float));
+            if (src->flayer) dst->flayer[nf] = src->flayer[i];
+            nf++;
+        }
+    dst->nv += nv;
+    dst->nf = nf;
+    free(map);
+}
+
+/* append src's 2D lines and cloud to dst */
+static void take_lines_cloud(Layer *dst, const Layer *src)
+{
+    int i;
+    dst->v2 = realloc(dst->v2, (dst->nv2 + src->nv2 + 1) * 3 * sizeof(double));
+    memcpy(dst->v2 + 3 * dst->nv2, src->v2 ? src->v2 : dst->v2, 3 * src->nv2 * sizeof(double));
+    dst->e2 = realloc(dst->e2, (dst->ne2 + src->ne2 + 1) * 2 * sizeof(int));
+    for (i = 0; i < 2 * src->ne2; i++) dst->e2[2 * dst->ne2 + i] = src->e2[i] + dst->nv2;
+    dst->nv2 += src->nv2;
+    dst->ne2 += src->ne2;
+    dst->c = realloc(dst->c, (dst->nc + src->nc + 1) * 3 * sizeof(double));
+    memcpy(dst->c + 3 * dst->nc, src->c ? src->c : dst->c, 3 * src->nc * sizeof(double));
+    dst->nc += src->nc;
+}
+
+/* keep only l's faces with sel[i] set (and the vertices they use) */
+static void keep_faces(Layer *l, const char *sel)
+{
+    Layer t;
+    memset(&t, 0, sizeof t);
+    take_faces(&t, l, sel);
+    free(l->v); free(l->f); free(l->uv); free(l->vnorm); free(l->vcolor); free(l->fcolor); free(l->flayer);
+    l->nv = t.nv; l->v = t.v; l->nf = t.nf; l->f = t.f;
+    l->uv = t.uv; l->vnorm = t.vnorm; l->vcolor = t.vcolor; l->fcolor = t.fcolor; l->flayer = t.flayer;
+}
+
+static int same_material(const Layer *a, const Layer *b)
+{
+    return !memcmp(a->i1, b->i1, sizeof a->i1) && !memcmp(a->f1, b->f1, sizeof a->f1) &&
+           !memcmp(a->f3, b->f3, sizeof a->f3) && !strcmp(a->texture, b->texture) && !strcmp(a->mask, b->mask);
+}
+
+/* 1: all layers into the first; 2: layers of the same material into the first of them */
+EXPORT void At3d_MergeObjects(int flag)
+{
+    int i, j;
+    for (i = 0; i < layerCount; i++)
+        for (j = i + 1; j < layerCount; )
+            if (flag == 1 || (flag == 2 && same_material(layers[i], layers[j]))) {
+                take_faces(layers[i], layers[j], NULL);
+                take_lines_cloud(layers[i], layers[j]);
+                store_remove(layers[j]);
+            } else j++;
+    trace("At3d_MergeObjects %d -> %d layers", flag, layerCount);
+}
+
+/* a layer's mark colour, distinct for each layer id */
+static void mark(Layer *l)
+{
+    int i;
+    free(l->fcolor);
+    l->fcolor = l->nf ? malloc(l->nf * 3 * sizeof(float)) : NULL;
+    for (i = 0; i < l->nf; i++) {
+        l->fcolor[3 * i] = (l->id & 255) / 255.0f;
+        l->fcolor[3 * i + 1] = ((l->id >> 8) & 255) / 255.0f;
+        l->fcolor[3 * i + 2] = ((l->id >> 16) & 255) / 255.0f;
+    }
+}
+
+EXPORT void At3d_MarkObjectFaceColor(void)
+{
+    int i;
+    for (i = 0; i < layerCount; i++) mark(layers[i]);
+    trace("At3d_MarkObjectFaceColor");
+}
+
+EXPORT void At3d_MarkFaceColor(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    if (l) mark(l);
+    trace("At3d_MarkFaceColor \"%s\"", n);
+}
+
+/* a new layer for part k of l, with l's material */
+static Layer *part_layer(const Layer *l, int k)
+{
+    char n[NAME_CAP + 1];
+    Layer *p;
+    snprintf(n, sizeof n, "%.68s_%d", l->name, k);
+    p = store_create(n);
+    memcpy(p->i1, l->i1, sizeof p->i1);
+    memcpy(p->f1, l->f1, sizeof p->f1);
+    memcpy(p->f3, l->f3, sizeof p->f3);
+    strcpy(p->texture, l->texture);
+    strcpy(p->mask, l->mask);
+    return p;
+}
+
+/* the faces of the first colour stay; each other colour goes to a new layer "name_2", ... */
+EXPORT void At3d_DivideFaceColors(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1], *sel;
+    Layer *l = lay(layerName, n);
+    int i, j, parts = 1;
+    if (!l || !l->fcolor || !l->nf) {
+        trace("At3d_DivideFaceColors \"%s\" -> 0", n);
+        return;
+    }
+    sel = malloc(l->nf);
+    for (i = 0; i < l->nf; i++) sel[i] = !memcmp(l->fcolor + 3 * i, l->fcolor, 3 * sizeof(float));
+    for (i = 0; i < l->nf; i++)
+        if (!sel[i]) {
+            char *part = calloc(l->nf, 1);
+            for (j = i; j < l->nf; j++)
+                if (!sel[j] && !memcmp(l->fcolor + 3 * j, l->fcolor + 3 * i, 3 * sizeof(float))) part[j] = sel[j] = 1;
+            take_faces(part_layer(l, ++parts), l, part);
+            free(part);
+        }
+    for (i = 0; i < l->nf; i++) sel[i] = !memcmp(l->fcolor + 3 * i, l->fcolor, 3 * sizeof(float));
+    keep_faces(l, sel);
+    free(sel);
+    trace("At3d_DivideFaceColors \"%s\" -> %d", n, parts);
+}
+
+EXPORT int At3d_SetFaceLayerPointer(int position, unsigned char *layerName, int layerPtr)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    int ok = l && position >= 0 && position < l->nf;
+    if (ok) {
+        if (!l->flayer) l->flayer = calloc(l->nf, sizeof(int));
+        l->flayer[position] = layerPtr;
+    }
+    trace("At3d_SetFaceLayerPointer %d \"%s\" %d -> %d", position, n, layerPtr, ok);
+    return ok;
+}
+
+/* faces whose layer pointer is another layer's handle move to that layer */
+EXPORT void At3d_DivideFaceLayerPointers(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1], *sel, *stay;
+    Layer *l = lay(layerName, n);
+    int i, j, moved = 0;
+    if (!l || !l->flayer || !l->nf) {
+        trace("At3d_DivideFaceLayerPointers \"%s\" -> 0", n);
+        return;
+    }
+    sel = malloc(l->nf);
+    stay = malloc(l->nf);
+    memset(stay, 1, l->nf);
+    for (j = 0; j < layerCount; j++) {
+        if (layers[j] == l) continue;
+        for (i = 0; i < l->nf; i++) sel[i] = l->flayer[i] == layers[j]->id;
+        if (!memchr(sel, 1, l->nf)) continue;
+        take_faces(layers[j], l, sel);
+        for (i = 0; i < l->nf; i++)
+            if (sel[i]) stay[i] = 0, moved++;
+    }
+    keep_faces(l, stay);
+    free(sel);
+    free(stay);
+    trace("At3d_DivideFaceLayerPointers \"%s\" -> %d", n, moved);
+}
+
+/* recorded, nothing merged or divided */
+EXPORT void At3d_MergeVertices(int flag, double *distance)
+{
+    trace("At3d_MergeVertices %d%s", flag, fmtd(distance, 3));
+}
+
+EXPORT void At3d_DivideTriangles(unsigned char *layerName, int typeFlag)
+{
+    char n[NAME_CAP + 1];
+    rd(layerName, NAME_CAP, n);
+    trace("At3d_DivideTriangles \"%s\" %d", n, typeFlag);
+}
+
+/* ---- object operations on all layers' vertices (mesh, 2D, cloud) ---- */
+/* p = m p + t for every vertex; normals turn with m when turn is set */
+static void obj_map(const double m[9], const double t[3], int turn)
+{
+    int i, j, kind, k;
+    for (i = 0; i < layerCount; i++) {
+        Layer *l = layers[i];
+        for (kind = 0; kind < 3; kind++) {
+            double *a = *vx_a(l, kind);
+            for (j = 0; j < *vx_n(l, kind); j++) {
+                double p[3];
+                memcpy(p, a + 3 * j, sizeof p);
+                for (k = 0; k < 3; k++) a[3 * j + k] = m[3 * k] * p[0] + m[3 * k + 1] * p[1] + m[3 * k + 2] * p[2] + t[k];
+            }
+        }
+        if (turn && l->vnorm)
+            for (j = 0; j < 3 * l->nf; j++) {
+                float *q = l->vnorm + 3 * j, p[3];
+                memcpy(p, q, sizeof p);
+                for (k = 0; k < 3; k++) q[k] = (float)(m[3 * k] * p[0] + m[3 * k + 1] * p[1] + m[3 * k + 2] * p[2]);
+            }
+    }
+}
+
+static void obj_move(double x, double y, double z)
+{
+    static const double id[9] = {1, 0, 0, 0, 1, 0, 0, 0, 1};
+    double t[3] = {x, y, z};
+    obj_map(id, t, 0);
+}
+
+/* bounding box of everything (zeros when empty) and its centre */
+static void obj_box(double mn[3], double mx[3], double c[3])
+{
+    int k;
+    if (!store_bbox(mn, mx))
+        for (k = 0; k < 3; k++) mn[k] = mx[k] = 0;
+    for (k = 0; k < 3; k++) c[k] = (mn[k] + mx[k]) / 2;
+}
+
+/* turn (or mirror) by m about the origin when asked (rotations with flag 181), else the centre */
+static void obj_turn(const char *fn, const double m[9], int aboutOrigin)
+{
+    double mn[3], mx[3], c[3], t[3];
+    int k;
+    obj_box(mn, mx, c);
+    if (aboutOrigin) c[0] = c[1] = c[2] = 0;
+    for (k = 0; k < 3; k++) t[k] = c[k] - (m[3 * k] * c[0] + m[3 * k + 1] * c[1] + m[3 * k + 2] * c[2]);
+    obj_map(m, t, 1);
+    trace("%s about %g %g %g", fn, c[0], c[1], c[2]);
+}
+
+EXPORT void At3d_GetObjectMinMax(double *arrayPtr)
+{
+    double mn[3], mx[3], c[3];
+    int k;
+    obj_box(mn, mx, c);
+    for (k = 0; k < 3; k++) {
+        arrayPtr[2 * k] = mn[k];
+        arrayPtr[2 * k + 1] = mx[k];
+    }
+    trace("At3d_GetObjectMinMax ->%s", fmtd(arrayPtr, 6));
+}
+
+EXPORT void At3d_GetObjectCenter(double *arrayPtr)
+{
+    double mn[3], mx[3];
+    obj_box(mn, mx, arrayPtr);
+    trace("At3d_GetObjectCenter ->%s", fmtd(arrayPtr, 3));
+}
+
+EXPORT void At3d_SetObjectCenter(double *arrayPtr)
+{
+    double mn[3], mx[3], c[3];
+    obj_box(mn, mx, c);
+    obj_move(arrayPtr[0] - c[0], arrayPtr[1] - c[1], arrayPtr[2] - c[2]);
+    trace("At3d_SetObjectCenter%s", fmtd(arrayPtr, 3));
+}
+
+EXPORT void At3d_SetObject_MinXYZ(double *arrayPtr)
+{
+    double mn[3], mx[3], c[3];
+    obj_box(mn, mx, c);
+    obj_move(arrayPtr[0] - mn[0], arrayPtr[1] - mn[1], arrayPtr[2] - mn[2]);
+    trace("At3d_SetObject_MinXYZ%s", fmtd(arrayPtr, 3));
+}
+
+EXPORT void At3d_SetObject_Min000(void)
+{
+    double mn[3], mx[3], c[3];
+    obj_box(mn, mx, c);
+    obj_move(-mn[0], -mn[1], -mn[2]);
+    trace("At3d_SetObject_Min000");
+}
+
+/* centre x and y on 0, lowest z at 0 */
+EXPORT void At3d_SetObject_XYCenter_Z0(void)
+{
+    double mn[3], mx[3], c[3];
+    obj_box(mn, mx, c);
+    obj_move(-c[0], -c[1], -mn[2]);
+    trace("At3d_SetObject_XYCenter_Z0");
+}
+
+/* factors about the origin */
+EXPORT void At3d_ScaleObject(double *arrayPtr)
+{
+    double m[9] = {arrayPtr[0], 0, 0, 0, arrayPtr[1], 0, 0, 0, arrayPtr[2]}, t[3] = {0, 0, 0};
+    obj_map(m, t, 0);
+    trace("At3d_ScaleObject%s", fmtd(arrayPtr, 3));
+}
+
+EXPORT void At3d_ZeroAll_Z(void)
+{
+    double m[9] = {1, 0, 0, 0, 1, 0, 0, 0, 0}, t[3] = {0, 0, 0};
+    obj_map(m, t, 0);
+    trace("At3d_ZeroAll_Z");
+}
+
+/* mirrors about the centre */
+EXPORT void At3d_MirrorObjectX(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, 1}; obj_turn(__func__, m, 0); }
+EXPORT void At3d_MirrorObjectY(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, 1}; obj_turn(__func__, m, 0); }
+EXPORT void At3d_MirrorObjectZ(void) { double m[9] = {1, 0, 0, 0, 1, 0, 0, 0, -1}; obj_turn(__func__, m, 0); }
+/* quarter turns, right-handed: +90 about X takes y to z */
+EXPORT void At3d_RotateObjectX_90Plus(void) { double m[9] = {1, 0, 0, 0, 0, -1, 0, 1, 0}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectX_90Minus(void) { double m[9] = {1, 0, 0, 0, 0, 1, 0, -1, 0}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectX_180(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, -1}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectY_90Plus(void) { double m[9] = {0, 0, 1, 0, 1, 0, -1, 0, 0}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectY_90Minus(void) { double m[9] = {0, 0, -1, 0, 1, 0, 1, 0, 0}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectY_180(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, -1}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectZ_90Plus(void) { double m[9] = {0, -1, 0, 1, 0, 0, 0, 0, 1}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectZ_90Minus(void) { double m[9] = {0, 1, 0, -1, 0, 0, 0, 0, 1}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectZ_180(void) { double m[9] = {-1, 0, 0, 0, -1, 0, 0, 0, 1}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectXYZ(void) { trace("At3d_RotateObjectXYZ"); }
+
+/* ---- watertight: how many faces use each edge of each layer ---- */
+static int edge_cmp(const void *a, const void *b)
+{
+    const int *x = a, *y = b;
+    return x[0] != y[0] ? (x[0] > y[0]) - (x[0] < y[0]) : (x[1] > y[1]) - (x[1] < y[1]);
+}
+
+/* 1 every edge used twice, -1 some edge once, 2 some edge three times or more, -2 both;
+ * 0 without faces */
+EXPORT int At3d_Check_For_Watertight_Meshes(void)
+{
+    int i, j, k, once = 0, more = 0, faces = 0;
+    for (i = 0; i < layerCount; i++) {
+        Layer *l = layers[i];
+        int *e = malloc((6 * l->nf + 1) * sizeof(int));
+        for (j = 0; j < l->nf; j++)
+            for (k = 0; k < 3; k++) {
+                int a = l->f[3 * j + k], b = l->f[3 * j + (k + 1) % 3];
+                e[6 * j + 2 * k] = a < b ? a : b;
+                e[6 * j + 2 * k + 1] = a < b ? b : a;
+            }
+        qsort(e, 3 * l->nf, 2 * sizeof(int), edge_cmp);
+        for (j = 0; j < 3 * l->nf; j = k) {
+            for (k = j + 1; k < 3 * l->nf && !edge_cmp(e + 2 * j, e + 2 * k); k++) ;
+            if (k - j == 1) once = 1;
+            if (k - j >= 3) more = 1;
+        }
+        faces += l->nf;
+        free(e);
+    }
+    i = !faces ? 0 : once && more ? -2 : once ? -1 : more ? 2 : 1;
+    trace("At3d_Check_For_Watertight_Meshes -> %d", i);
+    return i;
+}
+
+EXPORT void At3d_Make_Edges_For_Holes_Layer(void) { trace("At3d_Make_Edges_For_Holes_Layer"); }
+EXPORT void At3d_Make_Edges_For_Shared_Edges_Layer(void) { trace("At3d_Make_Edges_For_Shared_Edges_Layer"); }
+EXPORT void At3d_Remove_Layers_Watertight_Check(void) { trace("At3d_Remove_Layers_Watertight_Check"); }
+
+/* ---- erasing lines and clouds, uv, smoothing ---- */
+static void erase_lines(Layer *l) { free(l->v2); free(l->e2); l->v2 = NULL; l->e2 = NULL; l->nv2 = l->ne2 = 0; }
+static void erase_cloud(Layer *l) { free(l->c); l->c = NULL; l->nc = 0; }
+
+EXPORT void At3d_Erase_Lines(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    if (l) erase_lines(l);
+    trace("At3d_Erase_Lines \"%s\"", n);
+}
+
+EXPORT void At3d_Erase_All_Lines(void)
+{
+    int i;
+    for (i = 0; i < layerCount; i++) erase_lines(layers[i]);
+    trace("At3d_Erase_All_Lines");
+}
+
+EXPORT void At3d_Erase_Clouds(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    if (l) erase_cloud(l);
+    trace("At3d_Erase_Clouds \"%s\"", n);
+}
+
+EXPORT void At3d_Erase_All_Clouds(void)
+{
+    int i;
+    for (i = 0; i < layerCount; i++) erase_cloud(layers[i]);
+    trace("At3d_Erase_All_Clouds");
+}
+
+EXPORT int At3d_Remove_UV_Coordinates(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(layerName, n);
+    if (l) { free(l->uv); l->uv = NULL; }
+    trace("At3d_Remove_UV_Coordinates \"%s\" -> %d", n, l != NULL);
+    return l != NULL;
+}
+
+/* recorded: no uv mapping, no smoothing */
+EXPORT int At3d_Set_UV_Transform(unsigned char *layerName, float *centerPtr, float rotation, float *scalePtr, float *translationPtr)
+{
+    char n[NAME_CAP + 1];
+    rd(layerName, NAME_CAP, n);
+    trace("At3d_Set_UV_Transform \"%s\"%s %g%s%s -> 1", n, fmtf(centerPtr, 2), rotation, fmtf(scalePtr, 2), fmtf(translationPtr, 2));
+    return 1;
+}
+
+EXPORT int At3d_Create_UV_Coordinates(unsigned char *layerName, int type)
+{
+    char n[NAME_CAP + 1];
+    rd(layerName, NAME_CAP, n);
+    trace("At3d_Create_UV_Coordinates \"%s\" %d -> 1", n, type);
+    return 1;
+}
+
+EXPORT void At3d_Create_UV_Dialog(void) { trace("At3d_Create_UV_Dialog"); }
+EXPORT void At3d_VertNormAllCalculate(void) { trace("At3d_VertNormAllCalculate"); }
+EXPORT void At3d_VertNormAllErase(void) { trace("At3d_VertNormAllErase"); }
+
+EXPORT void At3d_VertNormCalculate(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1];
+    rd(layerName, NAME_CAP, n);
+    trace("At3d_VertNormCalculate \"%s\"", n);
+}
+
+EXPORT void At3d_VertNormErase(unsigned char *layerName)
+{
+    char n[NAME_CAP + 1];
+    rd(layerName, NAME_CAP, n);
+    trace("At3d_VertNormErase \"%s\"", n);
+}
+
+/* ---- 2D outlines: added to the layer's 2D vertices and edges ---- */
+static int outlineGiven;
+
+static int outline(const char *fn, unsigned char *name, int count, const double *d, const float *f, int closedFlag)
+{
+    char n[NAME_CAP + 1];
+    Layer *l = lay(name, n);
+    int i, ok = l && count > 0;
+    if (ok) {
+        int v0 = l->nv2, ne = count - 1 + (closedFlag && count > 2);
+        l->v2 = realloc(l->v2, (v0 + count) * 3 * sizeof(double));
+        for (i = 0; i < 3 * count; i++) l->v2[3 * v0 + i] = d ? d[i] : f[i];
+        l->e2 = realloc(l->e2, (l->ne2 + ne + 1) * 2 * sizeof(int));
+        for (i = 0; i < ne; i++) {
+            l->e2[2 * (l->ne2 + i)] = v0 + i;
+            l->e2[2 * (l->ne2 + i) + 1] = v0 + (i + 1) % count;
+        }
+        l->nv2 += count;
+        l->ne2 += ne;
+        outlineGiven = 1;
+    }
+    trace("%s \"%s\" %d %d -> %d", fn, n, count, closedFlag, ok);
+    return ok;
+}
+
+EXPORT int At3d_Set_2D_Outline(unsigned char *n, int c, double *p, int closed) { return outline(__func__, n, c, p, NULL, closed); }
+EXPORT int At3d_Set_2D_FloatOutline(unsigned char *n, int c, float *p, int closed) { return outline(__func__, n, c, NULL, p, closed); }
+
+/* 1 when an outline was given since the last Done */
+EXPORT int At3d_Transfer_2D_Outline_Done(double extrusionHeight)
+{
+    int r = outlineGiven;
+    outlineGiven = 0;
+    trace("At3d_Transfer_2D_Outline_Done %g -> %d", extrusionHeight, r);
+    return r;
+}
