@@ -103,11 +103,22 @@ static void store_remove(Layer *l)
     layer_free(l);
 }
 
-/* the layer a caller's name buffer names; the name read goes to n for the trace */
+/* the layer a caller's name buffer names; the name read goes to n for the trace. A name whose
+ * length is a multiple of 8 may come followed by bytes of the next managed object
+ * (at3dx-calls.md section 1): a layer named by such a prefix of what was read is taken. */
 static Layer *lay(const unsigned char *p, char *n)
 {
+    Layer *l;
+    int k;
     rd(p, NAME_CAP, n);
-    return store_find(n);
+    if ((l = store_find(n))) return l;
+    for (k = 8; k < (int)strlen(n); k += 8) {
+        char c = n[k];
+        n[k] = 0;
+        if ((l = store_find(n))) return l;
+        n[k] = c;
+    }
+    return NULL;
 }
 
 /* " v0 v1 ..." of k numbers, for the trace */
@@ -939,13 +950,13 @@ static void obj_box(double mn[3], double mx[3], double c[3])
     for (k = 0; k < 3; k++) c[k] = (mn[k] + mx[k]) / 2;
 }
 
-/* turn (or mirror) by m about the origin when asked (rotations with flag 181), else the centre */
-static void obj_turn(const char *fn, const double m[9], int aboutOrigin)
+/* turn or mirror by m: about the origin when flag 181 is set, else about the centre */
+static void obj_turn(const char *fn, const double m[9])
 {
     double mn[3], mx[3], c[3], t[3];
     int k;
     obj_box(mn, mx, c);
-    if (aboutOrigin) c[0] = c[1] = c[2] = 0;
+    if (flags[181]) c[0] = c[1] = c[2] = 0;
     for (k = 0; k < 3; k++) t[k] = c[k] - (m[3 * k] * c[0] + m[3 * k + 1] * c[1] + m[3 * k + 2] * c[2]);
     obj_map(m, t, 1);
     trace("%s about %g %g %g", fn, c[0], c[1], c[2]);
@@ -1018,20 +1029,19 @@ EXPORT void At3d_ZeroAll_Z(void)
     trace("At3d_ZeroAll_Z");
 }
 
-/* mirrors about the centre */
-EXPORT void At3d_MirrorObjectX(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, 1}; obj_turn(__func__, m, 0); }
-EXPORT void At3d_MirrorObjectY(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, 1}; obj_turn(__func__, m, 0); }
-EXPORT void At3d_MirrorObjectZ(void) { double m[9] = {1, 0, 0, 0, 1, 0, 0, 0, -1}; obj_turn(__func__, m, 0); }
+EXPORT void At3d_MirrorObjectX(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, 1}; obj_turn(__func__, m); }
+EXPORT void At3d_MirrorObjectY(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, 1}; obj_turn(__func__, m); }
+EXPORT void At3d_MirrorObjectZ(void) { double m[9] = {1, 0, 0, 0, 1, 0, 0, 0, -1}; obj_turn(__func__, m); }
 /* quarter turns, right-handed: +90 about X takes y to z */
-EXPORT void At3d_RotateObjectX_90Plus(void) { double m[9] = {1, 0, 0, 0, 0, -1, 0, 1, 0}; obj_turn(__func__, m, flags[181]); }
-EXPORT void At3d_RotateObjectX_90Minus(void) { double m[9] = {1, 0, 0, 0, 0, 1, 0, -1, 0}; obj_turn(__func__, m, flags[181]); }
-EXPORT void At3d_RotateObjectX_180(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, -1}; obj_turn(__func__, m, flags[181]); }
-EXPORT void At3d_RotateObjectY_90Plus(void) { double m[9] = {0, 0, 1, 0, 1, 0, -1, 0, 0}; obj_turn(__func__, m, flags[181]); }
-EXPORT void At3d_RotateObjectY_90Minus(void) { double m[9] = {0, 0, -1, 0, 1, 0, 1, 0, 0}; obj_turn(__func__, m, flags[181]); }
-EXPORT void At3d_RotateObjectY_180(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, -1}; obj_turn(__func__, m, flags[181]); }
-EXPORT void At3d_RotateObjectZ_90Plus(void) { double m[9] = {0, -1, 0, 1, 0, 0, 0, 0, 1}; obj_turn(__func__, m, flags[181]); }
-EXPORT void At3d_RotateObjectZ_90Minus(void) { double m[9] = {0, 1, 0, -1, 0, 0, 0, 0, 1}; obj_turn(__func__, m, flags[181]); }
-EXPORT void At3d_RotateObjectZ_180(void) { double m[9] = {-1, 0, 0, 0, -1, 0, 0, 0, 1}; obj_turn(__func__, m, flags[181]); }
+EXPORT void At3d_RotateObjectX_90Plus(void) { double m[9] = {1, 0, 0, 0, 0, -1, 0, 1, 0}; obj_turn(__func__, m); }
+EXPORT void At3d_RotateObjectX_90Minus(void) { double m[9] = {1, 0, 0, 0, 0, 1, 0, -1, 0}; obj_turn(__func__, m); }
+EXPORT void At3d_RotateObjectX_180(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, -1}; obj_turn(__func__, m); }
+EXPORT void At3d_RotateObjectY_90Plus(void) { double m[9] = {0, 0, 1, 0, 1, 0, -1, 0, 0}; obj_turn(__func__, m); }
+EXPORT void At3d_RotateObjectY_90Minus(void) { double m[9] = {0, 0, -1, 0, 1, 0, 1, 0, 0}; obj_turn(__func__, m); }
+EXPORT void At3d_RotateObjectY_180(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, -1}; obj_turn(__func__, m); }
+EXPORT void At3d_RotateObjectZ_90Plus(void) { double m[9] = {0, -1, 0, 1, 0, 0, 0, 0, 1}; obj_turn(__func__, m); }
+EXPORT void At3d_RotateObjectZ_90Minus(void) { double m[9] = {0, 1, 0, -1, 0, 0, 0, 0, 1}; obj_turn(__func__, m); }
+EXPORT void At3d_RotateObjectZ_180(void) { double m[9] = {-1, 0, 0, 0, -1, 0, 0, 0, 1}; obj_turn(__func__, m); }
 EXPORT void At3d_RotateObjectXYZ(void) { trace("At3d_RotateObjectXYZ"); }
 
 /* ---- watertight: how many faces use each edge of each layer ---- */
