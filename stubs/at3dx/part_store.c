@@ -789,7 +789,7 @@ EXPORT void At3d_MergeObjects(int flag)
 }
 
 /* a layer's mark colour, distinct for each layer id */
-static void mark(Layer *l)
+static void mark_layer(Layer *l)
 {
     int i;
     free(l->fcolor);
@@ -804,7 +804,7 @@ static void mark(Layer *l)
 EXPORT void At3d_MarkObjectFaceColor(void)
 {
     int i;
-    for (i = 0; i < layerCount; i++) mark(layers[i]);
+    for (i = 0; i < layerCount; i++) mark_layer(layers[i]);
     trace("At3d_MarkObjectFaceColor");
 }
 
@@ -812,7 +812,7 @@ EXPORT void At3d_MarkFaceColor(unsigned char *layerName)
 {
     char n[NAME_CAP + 1];
     Layer *l = lay(layerName, n);
-    if (l) mark(l);
+    if (l) mark_layer(l);
     trace("At3d_MarkFaceColor \"%s\"", n);
 }
 
@@ -912,7 +912,7 @@ EXPORT void At3d_DivideTriangles(unsigned char *layerName, int typeFlag)
 
 /* ---- object operations on all layers' vertices (mesh, 2D, cloud) ---- */
 /* p = m p + t for every vertex; normals turn with m when turn is set */
-static void obj_map(const double m[9], const double t[3], int turn)
+static void scene_map(const double m[9], const double t[3], int turn)
 {
     int i, j, kind, k;
     for (i = 0; i < layerCount; i++) {
@@ -934,15 +934,15 @@ static void obj_map(const double m[9], const double t[3], int turn)
     }
 }
 
-static void obj_move(double x, double y, double z)
+static void scene_move(double x, double y, double z)
 {
     static const double id[9] = {1, 0, 0, 0, 1, 0, 0, 0, 1};
     double t[3] = {x, y, z};
-    obj_map(id, t, 0);
+    scene_map(id, t, 0);
 }
 
 /* bounding box of everything (zeros when empty) and its centre */
-static void obj_box(double mn[3], double mx[3], double c[3])
+static void scene_box(double mn[3], double mx[3], double c[3])
 {
     int k;
     if (!store_bbox(mn, mx))
@@ -951,14 +951,14 @@ static void obj_box(double mn[3], double mx[3], double c[3])
 }
 
 /* turn or mirror by m: about the origin when flag 181 is set, else about the centre */
-static void obj_turn(const char *fn, const double m[9])
+static void scene_turn(const char *fn, const double m[9])
 {
     double mn[3], mx[3], c[3], t[3];
     int k;
-    obj_box(mn, mx, c);
+    scene_box(mn, mx, c);
     if (flags[181]) c[0] = c[1] = c[2] = 0;
     for (k = 0; k < 3; k++) t[k] = c[k] - (m[3 * k] * c[0] + m[3 * k + 1] * c[1] + m[3 * k + 2] * c[2]);
-    obj_map(m, t, 1);
+    scene_map(m, t, 1);
     trace("%s about %g %g %g", fn, c[0], c[1], c[2]);
 }
 
@@ -966,7 +966,7 @@ EXPORT void At3d_GetObjectMinMax(double *arrayPtr)
 {
     double mn[3], mx[3], c[3];
     int k;
-    obj_box(mn, mx, c);
+    scene_box(mn, mx, c);
     for (k = 0; k < 3; k++) {
         arrayPtr[2 * k] = mn[k];
         arrayPtr[2 * k + 1] = mx[k];
@@ -977,31 +977,31 @@ EXPORT void At3d_GetObjectMinMax(double *arrayPtr)
 EXPORT void At3d_GetObjectCenter(double *arrayPtr)
 {
     double mn[3], mx[3];
-    obj_box(mn, mx, arrayPtr);
+    scene_box(mn, mx, arrayPtr);
     trace("At3d_GetObjectCenter ->%s", fmtd(arrayPtr, 3));
 }
 
 EXPORT void At3d_SetObjectCenter(double *arrayPtr)
 {
     double mn[3], mx[3], c[3];
-    obj_box(mn, mx, c);
-    obj_move(arrayPtr[0] - c[0], arrayPtr[1] - c[1], arrayPtr[2] - c[2]);
+    scene_box(mn, mx, c);
+    scene_move(arrayPtr[0] - c[0], arrayPtr[1] - c[1], arrayPtr[2] - c[2]);
     trace("At3d_SetObjectCenter%s", fmtd(arrayPtr, 3));
 }
 
 EXPORT void At3d_SetObject_MinXYZ(double *arrayPtr)
 {
     double mn[3], mx[3], c[3];
-    obj_box(mn, mx, c);
-    obj_move(arrayPtr[0] - mn[0], arrayPtr[1] - mn[1], arrayPtr[2] - mn[2]);
+    scene_box(mn, mx, c);
+    scene_move(arrayPtr[0] - mn[0], arrayPtr[1] - mn[1], arrayPtr[2] - mn[2]);
     trace("At3d_SetObject_MinXYZ%s", fmtd(arrayPtr, 3));
 }
 
 EXPORT void At3d_SetObject_Min000(void)
 {
     double mn[3], mx[3], c[3];
-    obj_box(mn, mx, c);
-    obj_move(-mn[0], -mn[1], -mn[2]);
+    scene_box(mn, mx, c);
+    scene_move(-mn[0], -mn[1], -mn[2]);
     trace("At3d_SetObject_Min000");
 }
 
@@ -1009,8 +1009,8 @@ EXPORT void At3d_SetObject_Min000(void)
 EXPORT void At3d_SetObject_XYCenter_Z0(void)
 {
     double mn[3], mx[3], c[3];
-    obj_box(mn, mx, c);
-    obj_move(-c[0], -c[1], -mn[2]);
+    scene_box(mn, mx, c);
+    scene_move(-c[0], -c[1], -mn[2]);
     trace("At3d_SetObject_XYCenter_Z0");
 }
 
@@ -1018,30 +1018,30 @@ EXPORT void At3d_SetObject_XYCenter_Z0(void)
 EXPORT void At3d_ScaleObject(double *arrayPtr)
 {
     double m[9] = {arrayPtr[0], 0, 0, 0, arrayPtr[1], 0, 0, 0, arrayPtr[2]}, t[3] = {0, 0, 0};
-    obj_map(m, t, 0);
+    scene_map(m, t, 0);
     trace("At3d_ScaleObject%s", fmtd(arrayPtr, 3));
 }
 
 EXPORT void At3d_ZeroAll_Z(void)
 {
     double m[9] = {1, 0, 0, 0, 1, 0, 0, 0, 0}, t[3] = {0, 0, 0};
-    obj_map(m, t, 0);
+    scene_map(m, t, 0);
     trace("At3d_ZeroAll_Z");
 }
 
-EXPORT void At3d_MirrorObjectX(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, 1}; obj_turn(__func__, m); }
-EXPORT void At3d_MirrorObjectY(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, 1}; obj_turn(__func__, m); }
-EXPORT void At3d_MirrorObjectZ(void) { double m[9] = {1, 0, 0, 0, 1, 0, 0, 0, -1}; obj_turn(__func__, m); }
+EXPORT void At3d_MirrorObjectX(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, 1}; scene_turn(__func__, m); }
+EXPORT void At3d_MirrorObjectY(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, 1}; scene_turn(__func__, m); }
+EXPORT void At3d_MirrorObjectZ(void) { double m[9] = {1, 0, 0, 0, 1, 0, 0, 0, -1}; scene_turn(__func__, m); }
 /* quarter turns, right-handed: +90 about X takes y to z */
-EXPORT void At3d_RotateObjectX_90Plus(void) { double m[9] = {1, 0, 0, 0, 0, -1, 0, 1, 0}; obj_turn(__func__, m); }
-EXPORT void At3d_RotateObjectX_90Minus(void) { double m[9] = {1, 0, 0, 0, 0, 1, 0, -1, 0}; obj_turn(__func__, m); }
-EXPORT void At3d_RotateObjectX_180(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, -1}; obj_turn(__func__, m); }
-EXPORT void At3d_RotateObjectY_90Plus(void) { double m[9] = {0, 0, 1, 0, 1, 0, -1, 0, 0}; obj_turn(__func__, m); }
-EXPORT void At3d_RotateObjectY_90Minus(void) { double m[9] = {0, 0, -1, 0, 1, 0, 1, 0, 0}; obj_turn(__func__, m); }
-EXPORT void At3d_RotateObjectY_180(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, -1}; obj_turn(__func__, m); }
-EXPORT void At3d_RotateObjectZ_90Plus(void) { double m[9] = {0, -1, 0, 1, 0, 0, 0, 0, 1}; obj_turn(__func__, m); }
-EXPORT void At3d_RotateObjectZ_90Minus(void) { double m[9] = {0, 1, 0, -1, 0, 0, 0, 0, 1}; obj_turn(__func__, m); }
-EXPORT void At3d_RotateObjectZ_180(void) { double m[9] = {-1, 0, 0, 0, -1, 0, 0, 0, 1}; obj_turn(__func__, m); }
+EXPORT void At3d_RotateObjectX_90Plus(void) { double m[9] = {1, 0, 0, 0, 0, -1, 0, 1, 0}; scene_turn(__func__, m); }
+EXPORT void At3d_RotateObjectX_90Minus(void) { double m[9] = {1, 0, 0, 0, 0, 1, 0, -1, 0}; scene_turn(__func__, m); }
+EXPORT void At3d_RotateObjectX_180(void) { double m[9] = {1, 0, 0, 0, -1, 0, 0, 0, -1}; scene_turn(__func__, m); }
+EXPORT void At3d_RotateObjectY_90Plus(void) { double m[9] = {0, 0, 1, 0, 1, 0, -1, 0, 0}; scene_turn(__func__, m); }
+EXPORT void At3d_RotateObjectY_90Minus(void) { double m[9] = {0, 0, -1, 0, 1, 0, 1, 0, 0}; scene_turn(__func__, m); }
+EXPORT void At3d_RotateObjectY_180(void) { double m[9] = {-1, 0, 0, 0, 1, 0, 0, 0, -1}; scene_turn(__func__, m); }
+EXPORT void At3d_RotateObjectZ_90Plus(void) { double m[9] = {0, -1, 0, 1, 0, 0, 0, 0, 1}; scene_turn(__func__, m); }
+EXPORT void At3d_RotateObjectZ_90Minus(void) { double m[9] = {0, 1, 0, -1, 0, 0, 0, 0, 1}; scene_turn(__func__, m); }
+EXPORT void At3d_RotateObjectZ_180(void) { double m[9] = {-1, 0, 0, 0, -1, 0, 0, 0, 1}; scene_turn(__func__, m); }
 EXPORT void At3d_RotateObjectXYZ(void) { trace("At3d_RotateObjectXYZ"); }
 
 /* ---- watertight: how many faces use each edge of each layer ---- */
@@ -1164,7 +1164,7 @@ EXPORT void At3d_VertNormErase(unsigned char *layerName)
 /* ---- 2D outlines: added to the layer's 2D vertices and edges ---- */
 static int outlineGiven;
 
-static int outline(const char *fn, unsigned char *name, int count, const double *d, const float *f, int closedFlag)
+static int outline_add(const char *fn, unsigned char *name, int count, const double *d, const float *f, int closedFlag)
 {
     char n[NAME_CAP + 1];
     Layer *l = lay(name, n);
@@ -1186,8 +1186,8 @@ static int outline(const char *fn, unsigned char *name, int count, const double 
     return ok;
 }
 
-EXPORT int At3d_Set_2D_Outline(unsigned char *n, int c, double *p, int closed) { return outline(__func__, n, c, p, NULL, closed); }
-EXPORT int At3d_Set_2D_FloatOutline(unsigned char *n, int c, float *p, int closed) { return outline(__func__, n, c, NULL, p, closed); }
+EXPORT int At3d_Set_2D_Outline(unsigned char *n, int c, double *p, int closed) { return outline_add(__func__, n, c, p, NULL, closed); }
+EXPORT int At3d_Set_2D_FloatOutline(unsigned char *n, int c, float *p, int closed) { return outline_add(__func__, n, c, NULL, p, closed); }
 
 /* 1 when an outline was given since the last Done */
 EXPORT int At3d_Transfer_2D_Outline_Done(double extrusionHeight)
