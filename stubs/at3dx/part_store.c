@@ -288,7 +288,7 @@ EXPORT int At3d_Get_Layer_MinMax(unsigned char *layerName, int *countsArrayPtr, 
     countsArrayPtr[2] = l->nv;
     countsArrayPtr[3] = l->ne2;
     countsArrayPtr[4] = l->nf;
-    if (!layer_bbox(l, mn, mx)) memset(mn, 0, sizeof mn), memset(mx, 0, sizeof mx);
+    layer_bbox(l, mn, mx);
     for (k = 0; k < 3; k++) {
         minMaxArrayPtr[2 * k] = mn[k];
         minMaxArrayPtr[2 * k + 1] = mx[k];
@@ -692,13 +692,12 @@ EXPORT int At3d_GetMaskName(unsigned char *n, unsigned char *t) { return tex_get
 EXPORT int At3d_SetMaskName(unsigned char *n, unsigned char *t) { return tex_set(__func__, n, t, 1); }
 
 /* ---- merging and splitting ---- */
-/* grow a per-face array from oldn to newn faces of k values, zero-filled; NULL stays NULL
+/* grow a per-face array from oldn to newn faces of size bytes, zero-filled; NULL stays NULL
  * unless force */
 static void *pf_grow(void *a, int oldn, int newn, int size, int force)
 {
-    if (!a && !force) return NULL;
-    a = realloc(a, newn * size);
-    if (!a) return NULL;
+    if (!a) return force ? calloc(newn + 1, size) : NULL;
+    a = realloc(a, (newn + 1) * size);
     memset((char *)a + oldn * size, 0, (newn - oldn) * size);
     return a;
 }

@@ -197,6 +197,23 @@ Public Class TransferTests
     End Sub
 
     <Fact>
+    Public Sub MergeAllObjectsKeepsEachFacesVerticesUvAndNormals()
+        ' The first layer has no uv once Remove UV has run: its faces get zeros.
+        Dim f = ShowForm()
+        Press(f.TransferBlueKnight)
+        Press(f.RemoveUV)
+        Press(f.TransferFrom)
+        Dim d = List(f)
+        Dim xyz = Dump(d.SelectMany(Function(l) l.xyz3D).ToArray())
+        Dim uv = Dump(d.SelectMany(Function(l) If(l.uv_tri, New CAt3dData.UV_TRI(l.TCount - 1) {})).ToArray())
+        Dim vn = Dump(d.SelectMany(Function(l) l.vnorm_tri).ToArray())
+        Press(f.MergeObjects)
+        Press(f.TransferFrom)
+        Assert.Equal({xyz, uv, vn}, {Dump(List(f)(0).xyz3D), Dump(List(f)(0).uv_tri), Dump(List(f)(0).vnorm_tri)})
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub EraseLinesAndCloudsRemoveUvAndTheRecordedUvAndSmoothButtons()
         Dim f = ShowForm()
         Press(f.TransferBlueKnight)
