@@ -41,7 +41,6 @@ Public Class ObjectTests
     Public Sub ObjectButtonsMoveScaleTurnAndMirrorAndRefreshTheBoxes()
         Dim f = ShowForm()
         Press(f.TransferTextureSquare1)
-        Dim steps As New List(Of (Button, Double()))
         Press(f.GetMinMaxObject)
         Assert.Equal({-1.0, 0, -1, 1, 0, 1}, Box(f))
         Edit(f, "5", "6", "7")
