@@ -24,9 +24,22 @@ void trace(const char *fmt, ...)
     fclose(fp);
 }
 
+/*
+ * The program passes its byte arrays' first element with no NUL after the text. Mono lays a byte
+ * array out as header, bounds pointer (NULL for a plain array) and length, then the bytes: where
+ * those words say so, the read stops at the array's end, since the bytes after it are not zero.
+ */
+static int arrayLength(const unsigned char *p)
+{
+    const void *bounds = *(const void *const *)(p - 16);
+    unsigned long length = *(const unsigned long *)(p - 8);
+    return (bounds == NULL && length > 0 && length <= TEXT_CAP) ? (int)length : -1;
+}
+
 static void rdany(const unsigned char *p, int cap, char *out, int keepLines)
 {
-    int n = 0;
+    int n = 0, length = p ? arrayLength(p) : -1;
+    if (length >= 0 && length < cap) cap = length;
     if (p)
         for (; n < cap && p[n]; n++) {
             unsigned char c = p[n];
