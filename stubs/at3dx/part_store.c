@@ -103,22 +103,11 @@ static void store_remove(Layer *l)
     layer_free(l);
 }
 
-/* the layer a caller's name buffer names; the name read goes to n for the trace. A name whose
- * length is a multiple of 8 may come followed by bytes of the next managed object
- * (at3dx-calls.md section 1): a layer named by such a prefix of what was read is taken. */
+/* the layer a caller's name buffer names; the name read goes to n for the trace */
 static Layer *lay(const unsigned char *p, char *n)
 {
-    Layer *l;
-    int k;
     rd(p, NAME_CAP, n);
-    if ((l = store_find(n))) return l;
-    for (k = 8; k < (int)strlen(n); k += 8) {
-        char c = n[k];
-        n[k] = 0;
-        if ((l = store_find(n))) return l;
-        n[k] = c;
-    }
-    return NULL;
+    return store_find(n);
 }
 
 /* " v0 v1 ..." of k numbers, for the trace */
