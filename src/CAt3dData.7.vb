@@ -631,6 +631,10 @@ NoNorms:
             imat0 = At3dPrototypes.At3d_LayerCount()
             If (imat0) Then
                k2 = 0
+               ' AE.GetBytes above left b80 and sp one name long; GetNextLayer and GetTextureName
+               ' write up to 80 and 260 bytes into them.
+               ReDim b80(LEN_LAYER_NAME - 1)
+               ReDim sp(MAX_PATH - 1)
                For ilayr = 0 To imat0 - 1
                   ' GetNextLayer takes the previous handle (0 to start) and writes the layer's
                   ' name into b80. A return of 0 ends the walk.
