@@ -26,7 +26,7 @@ Partial Public Class CMultiMatKnight
             If m < 0 Then
                 m = keys.Count
                 keys.Add(key)
-                materials.Add(New TEST_MATERIAL("Mat" & m, 0, ToRgb(g.ambientRGB), ToRgb(g.diffuseRGB), ToRgb(g.specularRGB), ToRgb(g.emissiveRGB), g.texturePathName))
+                materials.Add(New TEST_MATERIAL("Mat_" & m, 0, ToRgb(g.ambientRGB), ToRgb(g.diffuseRGB), ToRgb(g.specularRGB), ToRgb(g.emissiveRGB), g.texturePathName))
             End If
             If Not g.name Like "*_[12]" Then
                 p = New TEST_3D_DATA5(g.name, parents(parts.Count), 0, 0, 0, 0, Nothing, Nothing, Nothing, Nothing, parts.Count + 1, Nothing)

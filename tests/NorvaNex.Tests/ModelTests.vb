@@ -22,6 +22,9 @@ Public Class ModelTests
         Return TraceLines().Where(Function(l) l.StartsWith("At3d_" & name & " ")).ToList()
     End Function
 
+    ' Fails in some runs while names go to the library without a NUL: the knights' 8-byte names
+    ' (Ll_leg_1, Rl_leg_1, Pelvis_1) then pick up the next heap bytes ("Ll_leg_10") and the
+    ' transfer clears everything.
     <Fact>
     Public Sub RedKnightSendsTheGreenKnightsLayersWithRedTextures()
         Dim f = ShowForm()
@@ -41,14 +44,14 @@ Public Class ModelTests
     Public Sub MultiMatKnightSplitsItsSeventeenPartsIntoOneLayerAMaterial()
         Dim f = ShowForm()
         Dim layers = SendAndListLayers(f, f.TransferMultiMatKnight)
-        Assert.Equal("Head_Mat0 6,Head_Mat1 26,Head_Mat2 12,L_Fingers 24,L_Foot 24,L_Hand 32,LL_Arm 30,LL_Leg_Mat4 24," & _
-                     "LL_Leg_Mat7 12,LU_Arm 50,LU_Leg 24,Obj_Mat8 8,Obj_Mat9 14,Obj_Mat10 58,Pelvis 36,R_Foot 24,R_Hand 32," & _
-                     "RL_Arm 30,RL_Leg_Mat4 24,RL_Leg_Mat7 12,RU_Arm 50,RU_Leg 24,Torso 70", String.Join(",", layers))
+        Assert.Equal("Head_Mat_0 6,Head_Mat_1 26,Head_Mat_2 12,L_Fingers 24,L_Foot 24,L_Hand 32,LL_Arm 30,LL_Leg_Mat_4 24," & _
+                     "LL_Leg_Mat_7 12,LU_Arm 50,LU_Leg 24,Obj_Mat_8 8,Obj_Mat_9 14,Obj_Mat_10 58,Pelvis 36,R_Foot 24,R_Hand 32," & _
+                     "RL_Arm 30,RL_Leg_Mat_4 24,RL_Leg_Mat_7 12,RU_Arm 50,RU_Leg 24,Torso 70", String.Join(",", layers))
         ' Layers without a texture lose the uv they got in the one mesh; the parents follow the body.
         Assert.Equal(13, Calls("Remove_UV_Coordinates").Count)
-        Assert.Contains(Calls("Remove_UV_Coordinates"), Function(l) l.Contains("""Head_Mat1"""))
-        Assert.DoesNotContain(Calls("Remove_UV_Coordinates"), Function(l) l.Contains("""Head_Mat0"""))
-        Assert.Contains(Calls("SetLayerParent"), Function(l) l.Contains("""L_Foot"" ""LL_Leg_Mat4"""))
+        Assert.Contains(Calls("Remove_UV_Coordinates"), Function(l) l.Contains("""Head_Mat_1"""))
+        Assert.DoesNotContain(Calls("Remove_UV_Coordinates"), Function(l) l.Contains("""Head_Mat_0"""))
+        Assert.Contains(Calls("SetLayerParent"), Function(l) l.Contains("""L_Foot"" ""LL_Leg_Mat_4"""))
         f.Close()
     End Sub
 
