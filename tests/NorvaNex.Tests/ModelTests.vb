@@ -22,9 +22,6 @@ Public Class ModelTests
         Return TraceLines().Where(Function(l) l.StartsWith("At3d_" & name & " ")).ToList()
     End Function
 
-    ' Fails in some runs while names go to the library without a NUL: the knights' 8-byte names
-    ' (Ll_leg_1, Rl_leg_1, Pelvis_1) then pick up the next heap bytes ("Ll_leg_10") and the
-    ' transfer clears everything.
     <Fact>
     Public Sub RedKnightSendsTheGreenKnightsLayersWithRedTextures()
         Dim f = ShowForm()
