@@ -310,6 +310,7 @@ Partial Public Class CAt3dData
             At3d_WriteFlag(74, uvFlag)
             At3d_WriteFlag(86, vnormFlag)
             At3d_WriteFlag(149, vcolorFlag)
+            At3d_WriteFlag(92, showSaveMessagesFlag)
 
             If writeType = At3d_OutType.OUTTYPE_WAVEFRONT Then  '3-31-16
                 At3d_WriteFlag(75, 1) 'was False '3-20-13 prob for stand alone wmf file
