@@ -205,7 +205,7 @@ Public Class FileTests
     Public Sub ReadsThatLoadNothingLeaveTheSceneAndAGoodReadReplacesIt()
         Dim f = ShowForm()
         ReadAs(f, "Wavefront", f.Read, TempFile("two.obj", TwoLayers))
-        ReadAs(f, "3DS", f.Read, TempFile("two.3ds", TwoLayers))
+        ReadAs(f, "3D Studio", f.Read, TempFile("two.3ds", TwoLayers))
         ReadAs(f, "Wavefront", f.Read, TempFile("grid.obj", Grid))
         Assert.Equal(2, TraceLines().Where(Function(l) l.StartsWith("At3d_Read ") AndAlso l.EndsWith("-> 0")).Count())
         Assert.Equal("0 1 0 2 0 3", MinMax(f))
