@@ -7,21 +7,30 @@
  * the program's folder as at3dx.dll, and as msvcr70.dll for _controlfp.
  * When the environment variable AT3DX_TRACE names a file, every call appends one line to it.
  */
+#define _GNU_SOURCE
 #include "at3dx.h"
 
 int flags[FLAG_COUNT];
 
+/* one line a call: line breaks inside text arguments are written as \n and \r */
 void trace(const char *fmt, ...)
 {
     const char *path = getenv("AT3DX_TRACE");
     FILE *fp;
     va_list ap;
-    if (!path || !*path || !(fp = fopen(path, "a"))) return;
+    char *line, *c;
+    if (!path || !*path) return;
     va_start(ap, fmt);
-    vfprintf(fp, fmt, ap);
+    if (vasprintf(&line, fmt, ap) < 0) line = NULL;
     va_end(ap);
-    fputc('\n', fp);
-    fclose(fp);
+    if (line && (fp = fopen(path, "a"))) {
+        for (c = line; *c; c++)
+            if (*c == '\n' || *c == '\r') fprintf(fp, "\\%c", *c == '\n' ? 'n' : 'r');
+            else fputc(*c, fp);
+        fputc('\n', fp);
+        fclose(fp);
+    }
+    free(line);
 }
 
 /*

@@ -290,8 +290,6 @@ EXPORT int At3d_BufferRead(int type, double scaleFactor, unsigned char *bufferPt
 
 /* ---- OBJ out ---- */
 static char filesBufferName[PATH_CAP + 1];
-static unsigned char *filesMtlBuffer;
-static int filesMtlBufferSize;
 
 /* the OBJ text; mtl = the .mtl's name without extension, pad = reserve the mtllib line */
 static void obj_text(FilesText *t, const char *mtl, int pad)
@@ -387,11 +385,14 @@ EXPORT int At3d_GetMtlSize(void)
     return mtl.n;
 }
 
+/* the MTL goes into the caller's buffer at once: none of it waits for BufferName */
 EXPORT void At3d_SetMtlBuffer(unsigned char *bufferPtr, int bufferSize)
 {
+    FilesText mtl = {0};
     trace("At3d_SetMtlBuffer %d", bufferSize);
-    filesMtlBuffer = bufferPtr;
-    filesMtlBufferSize = bufferSize;
+    mtl_text(&mtl);
+    memcpy(bufferPtr, mtl.p, mtl.n < bufferSize ? mtl.n : bufferSize);
+    free(mtl.p);
 }
 
 EXPORT void At3d_BufferName(unsigned char *name)
@@ -400,24 +401,17 @@ EXPORT void At3d_BufferName(unsigned char *name)
     trace("At3d_BufferName \"%s\"", filesBufferName);
 }
 
-/* fills the OBJ into bufferPtr and the MTL into the buffer SetMtlBuffer gave, never past either */
+/* fills the OBJ into bufferPtr, never past it */
 EXPORT void At3d_BufferWrite(int type, double scaleFactor, unsigned char *bufferPtr, int bufferSize)
 {
-    FilesText obj = {0}, mtl = {0};
+    FilesText obj = {0};
     trace("At3d_BufferWrite %d %g %d", type, scaleFactor, bufferSize);
     if (type == FILES_OUT_OBJ) {
         obj_text(&obj, filesBufferName, 1);
         memcpy(bufferPtr, obj.p, obj.n < bufferSize ? obj.n : bufferSize);
-        if (filesMtlBuffer) {
-            mtl_text(&mtl);
-            memcpy(filesMtlBuffer, mtl.p, mtl.n < filesMtlBufferSize ? mtl.n : filesMtlBufferSize);
-        }
     }
-    filesMtlBuffer = NULL;
-    filesMtlBufferSize = 0;
     filesBufferName[0] = 0;
     free(obj.p);
-    free(mtl.p);
 }
 
 EXPORT int At3d_Relocate_Textures(unsigned char *path, int overwriteFlag, int typeFlag)
