@@ -7,26 +7,48 @@
  * the program's folder as at3dx.dll, and as msvcr70.dll for _controlfp.
  * When the environment variable AT3DX_TRACE names a file, every call appends one line to it.
  */
+#define _GNU_SOURCE
 #include "at3dx.h"
 
 int flags[FLAG_COUNT];
 
+/* one line a call: line breaks inside text arguments are written as \n and \r */
 void trace(const char *fmt, ...)
 {
     const char *path = getenv("AT3DX_TRACE");
     FILE *fp;
     va_list ap;
-    if (!path || !*path || !(fp = fopen(path, "a"))) return;
+    char *line, *c;
+    if (!path || !*path) return;
     va_start(ap, fmt);
-    vfprintf(fp, fmt, ap);
+    if (vasprintf(&line, fmt, ap) < 0) line = NULL;
     va_end(ap);
-    fputc('\n', fp);
-    fclose(fp);
+    if (line && (fp = fopen(path, "a"))) {
+        for (c = line; *c; c++)
+            if (*c == '\n' || *c == '\r') fprintf(fp, "\\%c", *c == '\n' ? 'n' : 'r');
+            else fputc(*c, fp);
+        fputc('\n', fp);
+        fclose(fp);
+    }
+    free(line);
+}
+
+/*
+ * The program passes its byte arrays' first element with no NUL after the text. Mono lays a byte
+ * array out as header, bounds pointer (NULL for a plain array) and length, then the bytes: where
+ * those words say so, the read stops at the array's end, since the bytes after it are not zero.
+ */
+static int arrayLength(const unsigned char *p)
+{
+    const void *bounds = *(const void *const *)(p - 16);
+    unsigned long length = *(const unsigned long *)(p - 8);
+    return (bounds == NULL && length > 0 && length <= TEXT_CAP) ? (int)length : -1;
 }
 
 static void rdany(const unsigned char *p, int cap, char *out, int keepLines)
 {
-    int n = 0;
+    int n = 0, length = p ? arrayLength(p) : -1;
+    if (length >= 0 && length < cap) cap = length;
     if (p)
         for (; n < cap && p[n]; n++) {
             unsigned char c = p[n];
