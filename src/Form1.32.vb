@@ -245,6 +245,8 @@ Partial Public Class Form1
         Else
             OglSnapShot_Bitmap.Dispose()
         End If
+        ' The bitmap allocates its own rows: a stride with no pixel memory (dataOfst is zero)
+        ' corrupted Mono's heap.
         OglSnapShot_Bitmap = New Bitmap(wid, hgt, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         OglSnapshot_Image.Image = OglSnapShot_Bitmap
 

@@ -63,6 +63,20 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub MovedVertexIsTheEditLayersFirstVertexAndMovesItsExtents()
+        Dim f = ShowForm()
+        ClickOnItsTab(f.TransferTextureSquare1)
+        ClickOnItsTab(f.StartEditVertices)
+        ClickOnItsTab(f.GetMoveVertex)
+        Assert.Equal({"-1", "0", "-1"}, Text(f.EditMoveVertexX, f.EditMoveVertexY, f.EditMoveVertexZ))
+        f.EditMoveVertexStep.Text = "4"
+        ClickOnItsTab(f.EditMoveVertexX2)
+        ClickOnItsTab(f.SelectFirstLayer)
+        Assert.Equal({"-1", "3"}, Text(f.LayerMinX, f.LayerMaxX))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub BevelListsAndExtrudeFlagsComeBackFromTheLibraryAndMouseActionsAllReachIt()
         Dim f = ShowForm()
         ClickOnItsTab(f.TransferTextureSquare1)

@@ -165,6 +165,43 @@ Public Class SettingsTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub XyzAndBitmapReadSettingsReachTheLibraryAsTyped()
+        Dim dir = Path.Combine(Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir) ' kept: Mono's file dialog opens on the last folder it used
+        Dim xyz = Path.Combine(dir, "grid.xyz"), bmp = Path.Combine(dir, "relief.bmp")
+        File.WriteAllText(xyz, "0 0 0") : File.WriteAllText(bmp, "")
+        Dim f = ShowForm()
+        f.XyzSkipDlg.Checked = True
+        f.XyzMeshType.Checked = True
+        f.XyzSaveAsDXF.Checked = True
+        f.XyzReadClip.Checked = True
+        f.XyzRows.Text = "3" : f.XyzColumns.Text = "4"
+        f.XyzFromRow.Text = "1" : f.XyzToRow.Text = "2" : f.XyzFromColumn.Text = "0" : f.XyzToColumn.Text = "3"
+        f.InCombo.SelectedIndex = 41
+        ClickAnswering(OnItsTab(f.Read), xyz)
+        f.XyzScanType.Checked = True
+        f.XyzScaleZ.Checked = True : f.XyzScaleFactorZ.Text = "2.5"
+        f.XyzUseNoData.Checked = True : f.XyzNoDataValue.Text = "-9999" : f.XyzNoDataReplaceValue.Text = "7"
+        ClickAnswering(OnItsTab(f.Read), xyz)
+        f.BitmapTo3D_SkipDlg.Checked = True
+        f.BitmapTo3D_ExtrudeHeight.Text = "1.5"
+        f.InCombo.SelectedIndex = 5
+        ClickAnswering(OnItsTab(f.Read), bmp)
+        f.BitmapToDem_SkipDlg.Checked = True
+        f.BitmapToDem_Multiplier1.Text = "2" : f.BitmapToDem_Multiplier2.Text = "3"
+        f.BitmapToDem_MinHeight.Text = "1" : f.BitmapToDem_Spacing.Text = "10"
+        f.InCombo.SelectedIndex = 6
+        ClickAnswering(OnItsTab(f.Read), bmp)
+        Dim lines = TraceLines()
+        For Each expected In {"At3d_XYZ_SetDelimiters "", ;""", "At3d_XYZ_SetRowsColumns 3 4", "At3d_XYZ_SetClipRectangle 1 2 0 3",
+                              "At3d_XYZ_SetDxfOutFile """ & Path.ChangeExtension(xyz, ".dxf") & """ 1",
+                              "At3d_XYZ_SetScaleFactorZ 2.5", "At3d_XYZ_SetNoDataValue -9999", "At3d_XYZ_SetNoDataReplaceValue 7",
+                              "At3d_SetBitmapTo3D_ExtrudeHeight 1.5", "At3d_SetBitmapToLandscapeValues 2 3 1 10"}
+            Assert.Contains(expected, lines)
+        Next
+        f.Close()
+    End Sub
 End Class
 
 Friend Module SettingsTestHelper
@@ -176,6 +213,7 @@ Friend Module SettingsTestHelper
             c = c.Parent
         End While
         CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+        Application.DoEvents()
         Return control
     End Function
 

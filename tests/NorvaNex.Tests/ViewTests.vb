@@ -80,7 +80,7 @@ Public Class ViewTests
     <Fact>
     Public Sub ViewerRenderQuadStageAndBackgroundControlsReachTheLibraryAsTyped()
         Dim dir = Path.Combine(Path.GetTempPath(), "view-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
+        Directory.CreateDirectory(dir) ' kept: Mono's file dialog opens on the last folder it used
         Dim stageImage = Path.Combine(dir, "stage.png"), backImage = Path.Combine(dir, "back.png")
         File.WriteAllText(stageImage, "") : File.WriteAllText(backImage, "")
         Dim f = ShowForm()
@@ -117,6 +117,5 @@ Public Class ViewTests
             Assert.Contains(expected, lines)
         Next
         f.Close()
-        Directory.Delete(dir, True)
     End Sub
 End Class
