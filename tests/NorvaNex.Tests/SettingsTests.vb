@@ -170,7 +170,9 @@ Public Class SettingsTests
         Dim dir = Path.Combine(Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir) ' kept: Mono's file dialog opens on the last folder it used
         Dim xyz = Path.Combine(dir, "grid.xyz"), bmp = Path.Combine(dir, "relief.bmp")
-        File.WriteAllText(xyz, "0 0 0") : File.WriteAllText(bmp, "")
+        File.WriteAllText(xyz, "0 0 0")
+        ' A real image: Mono's file dialog hangs listing an empty one.
+        Using b As New Drawing.Bitmap(1, 1) : b.Save(bmp) : End Using
         Dim f = ShowForm()
         f.XyzSkipDlg.Checked = True
         f.XyzMeshType.Checked = True

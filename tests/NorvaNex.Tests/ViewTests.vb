@@ -82,7 +82,8 @@ Public Class ViewTests
         Dim dir = Path.Combine(Path.GetTempPath(), "view-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir) ' kept: Mono's file dialog opens on the last folder it used
         Dim stageImage = Path.Combine(dir, "stage.png"), backImage = Path.Combine(dir, "back.png")
-        File.WriteAllText(stageImage, "") : File.WriteAllText(backImage, "")
+        ' Real images: Mono's file dialog hangs listing an empty one.
+        Using b As New Drawing.Bitmap(1, 1) : b.Save(stageImage) : b.Save(backImage) : End Using
         Dim f = ShowForm()
         ClearTrace()
         For Each b In {f.HideWindow, f.ShowWindow, f.SizeWindow2, f.MoveWindow2, f.OnTopYes, f.UseBBox, f.Parallel, f.XyzOn,
