@@ -29,7 +29,7 @@ void wr(unsigned char *out, int size, const char *s);
 
 extern int flags[FLAG_COUNT];
 
-/* ---- model store (part_store.c) ----
+/* ---- model store ----
  * Every array is malloc'd (NULL when empty) and sized by its count: v, v2 and c hold 3 doubles a
  * vertex, f 3 zero-based vertex indices a face, e2 2 indices an edge. The per-face arrays (uv 6,
  * vnorm 9, vcolor 12, fcolor 3 floats, flayer 1 int a face) are sized by nf, and NULL when the
