@@ -170,9 +170,7 @@ Public Class SettingsTests
         Dim dir = Path.Combine(Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir) ' kept: Mono's file dialog opens on the last folder it used
         Dim xyz = Path.Combine(dir, "grid.xyz"), bmp = Path.Combine(dir, "relief.bmp")
-        File.WriteAllText(xyz, "0 0 0")
-        ' A real image: Mono's file dialog hangs listing an empty one.
-        Using b As New Drawing.Bitmap(1, 1) : b.Save(bmp) : End Using
+        File.WriteAllText(xyz, "0 0 0") : File.WriteAllText(bmp, "")
         Dim f = ShowForm()
         f.XyzSkipDlg.Checked = True
         f.XyzMeshType.Checked = True
@@ -195,6 +193,7 @@ Public Class SettingsTests
         f.BitmapToDem_MinHeight.Text = "1" : f.BitmapToDem_Spacing.Text = "10"
         f.InCombo.SelectedIndex = 6
         ClickAnswering(OnItsTab(f.Read), bmp)
+        File.Delete(bmp) ' Mono's image file dialogs hang on a folder that holds an image
         Dim lines = TraceLines()
         For Each expected In {"At3d_XYZ_SetDelimiters "", ;""", "At3d_XYZ_SetRowsColumns 3 4", "At3d_XYZ_SetClipRectangle 1 2 0 3",
                               "At3d_XYZ_SetDxfOutFile """ & Path.ChangeExtension(xyz, ".dxf") & """ 1",

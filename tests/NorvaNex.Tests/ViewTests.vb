@@ -82,8 +82,7 @@ Public Class ViewTests
         Dim dir = Path.Combine(Path.GetTempPath(), "view-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir) ' kept: Mono's file dialog opens on the last folder it used
         Dim stageImage = Path.Combine(dir, "stage.png"), backImage = Path.Combine(dir, "back.png")
-        ' Real images: Mono's file dialog hangs listing an empty one.
-        Using b As New Drawing.Bitmap(1, 1) : b.Save(stageImage) : b.Save(backImage) : End Using
+        File.WriteAllText(stageImage, "") : File.WriteAllText(backImage, "")
         Dim f = ShowForm()
         ClearTrace()
         For Each b In {f.HideWindow, f.ShowWindow, f.SizeWindow2, f.MoveWindow2, f.OnTopYes, f.UseBBox, f.Parallel, f.XyzOn,
@@ -103,6 +102,7 @@ Public Class ViewTests
         ClickOnItsTab(f.ChangeStage)
         ClickAnswering(OnItsTab(f.GetStageImage), stageImage)
         ClickAnswering(OnItsTab(f.SelectBackgroundImage), backImage)
+        File.Delete(stageImage) : File.Delete(backImage) ' Mono's image file dialogs hang on a folder that holds an image
         Dim lines = TraceLines()
         For Each expected In {"At3d_Hide", "At3d_Show", "At3d_Size 350 250", "At3d_Position 10 40", "At3d_FormStyle 1",
                               "At3d_UseWireframe 0", "At3d_ViewType 1", "At3d_PlaneIndicator 1", "At3d_WriteFlag 123 1",
