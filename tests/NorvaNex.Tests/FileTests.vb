@@ -19,34 +19,20 @@ Public Class FileTests
         Return p
     End Function
 
-    ''' <summary>Brings the control's tab page to the front (a hidden button does not click).</summary>
-    Private Shared Sub Reveal(ByVal f As NorvaNex.Form1, ByVal c As Control)
-        Do Until c Is Nothing OrElse TypeOf c Is TabPage
-            c = c.Parent
-        Loop
-        f.TabControl1.SelectedTab = DirectCast(c, TabPage)
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub Click(ByVal f As NorvaNex.Form1, ByVal b As Button, ByVal ParamArray answers() As String)
-        Reveal(f, b)
-        ClickAnswering(b, answers)
-    End Sub
-
     Private Shared Sub ReadAs(ByVal f As NorvaNex.Form1, ByVal type As String, ByVal button As Button, ByVal file As String)
         f.InCombo.SelectedIndex = f.InCombo.FindStringExact(type)
-        Click(f, button, file)
+        Press(button, file)
     End Sub
 
     ''' <summary>Object tab Get Min Max: min X, max X, min Y, max Y, min Z, max Z.</summary>
     Private Shared Function MinMax(ByVal f As NorvaNex.Form1) As String
-        Click(f, f.GetMinMaxObject)
+        Press(f.GetMinMaxObject)
         Return String.Join(" ", f.MinXObject.Text, f.MaxXObject.Text, f.MinYObject.Text, f.MaxYObject.Text, f.MinZObject.Text, f.MaxZObject.Text)
     End Function
 
     ''' <summary>Layer page after the button: name, mesh vertices, triangles, line vertices, lines, max Z.</summary>
     Private Shared Function LayerPage(ByVal f As NorvaNex.Form1, ByVal b As Button) As String
-        Click(f, b)
+        Press(b)
         Return String.Join(" ", f.LayerMinMaxName.Text.TrimEnd(ChrW(0)), f.LayerMeshVerts.Text, f.LayerTriangles.Text,
                            f.LayerLineVerts.Text, f.LayerLines.Text, f.LayerMaxZ.Text)
     End Function
@@ -86,8 +72,8 @@ Public Class FileTests
         Dim written = TempFile("out.obj"), buffered = TempFile("buf.obj")
         ReadAs(f, "Wavefront", f.Read, src)
         f.OutCombo.SelectedIndex = f.OutCombo.FindStringExact("Wavefront")
-        Click(f, f.Write, written)
-        Click(f, f.BufferWrite, buffered)
+        Press(f.Write, written)
+        Press(f.BufferWrite, buffered)
         Dim mtl = File.ReadAllText(Path.ChangeExtension(written, ".mtl"))
         Assert.Contains("newmtl Roof", mtl)
         Assert.Contains("newmtl Wall", mtl)
@@ -110,7 +96,7 @@ Public Class FileTests
     Public Sub KmzSaveSendsTheKmlValuesAndGetDataFromDllShowsThemBack()
         Dim f = ShowForm()
         ReadAs(f, "Wavefront", f.Read, TempFile("two.obj", TwoLayers))
-        Reveal(f, f.KmlFolderName)
+        Reveal(f.KmlFolderName)
         f.KmlFolderName.Text = "Sites" : f.KmlFolderDescription.Text = "Old mill." : f.KmlPlacemarkName.Text = "Mill"
         f.KmlPlacemarkDescription.Text = "" : f.KmlUseModelsFolder.Checked = True : f.KmlModelsFolderName.Text = "models"
         f.KmlImagesFolderName.Text = ""
@@ -125,10 +111,10 @@ Public Class FileTests
         f.KmlModelAltitude.Text = "2" : f.KmlModelAltitudeMode.SelectedIndex = 2 : f.KmlModelHeading.Text = "45"
         f.KmlModelTilt.Text = "5" : f.KmlModelRoll.Text = "3"
         f.KmlModelScaleX.Text = "2" : f.KmlModelScaleY.Text = "3" : f.KmlModelScaleZ.Text = "4"
-        Click(f, f.KmlGetDataForDll)
+        Press(f.KmlGetDataForDll)
         Dim kmz = TempFile("site.kmz")
         f.OutCombo.SelectedIndex = f.OutCombo.FindStringExact("Google Earth KMZ")
-        Click(f, f.Write, kmz)
+        Press(f.Write, kmz)
         Assert.False(File.Exists(kmz))
         ' other values in the boxes and the program, then fetched back from the stand-in
         For Each t In {f.KmlFolderName, f.KmlPlacemarkName, f.KmlModelsFolderName, f.KmlLookAtLatitudeDegrees,
@@ -137,8 +123,8 @@ Public Class FileTests
         Next
         f.KmlLookAtLatitudeSign.Checked = False : f.KmlModelLongitudeSign.Checked = False : f.KmlUseModelsFolder.Checked = False
         f.KmlLookAtAltitudeMode.SelectedIndex = 0 : f.KmlModelAltitudeMode.SelectedIndex = 0
-        Click(f, f.KmlGetDataForDll)
-        Click(f, f.KMLGetDataFromDll)
+        Press(f.KmlGetDataForDll)
+        Press(f.KMLGetDataFromDll)
         Dim s = Function(t As TextBox) t.Text.TrimEnd(ChrW(0))
         Assert.Equal({"Sites", "Old mill.", "Mill", "null", "models", "null"},
                      {s(f.KmlFolderName), s(f.KmlFolderDescription), s(f.KmlPlacemarkName), s(f.KmlPlacemarkDescription),
@@ -173,7 +159,7 @@ Public Class FileTests
     Public Sub DemTabShowsTheGridInfoAndTheHeightUnderTheMouseOrNoData()
         Dim f = ShowForm()
         ReadAs(f, "ArcInfo ASCII Grid", f.Read, TempFile("hill.asc", Grid))
-        Click(f, f.GetDemInfo)
+        Press(f.GetDemInfo)
         Assert.Equal({"3", "2", "30", "30", "1", "6.5"},
                      {f.DemColumns.Text, f.DemRows.Text, f.DemXSpacing.Text, f.DemYSpacing.Text, f.DemMinHeight.Text, f.DemMaxHeight.Text})
         ' panel row 0 is the northern (last) grid row
@@ -192,11 +178,11 @@ Public Class FileTests
     Public Sub ShowSaveMessagesIsSentWithTheWriteFlags()
         Dim f = ShowForm()
         ReadAs(f, "Wavefront", f.Read, TempFile("two.obj", TwoLayers))
-        Reveal(f, f.ShowSaveMessages)
+        Reveal(f.ShowSaveMessages)
         f.ShowSaveMessages.Checked = True
         f.OutCombo.SelectedIndex = f.OutCombo.FindStringExact("Wavefront")
         ClearTrace()
-        Click(f, f.Write, TempFile("out.obj"))
+        Press(f.Write, TempFile("out.obj"))
         Assert.Contains("At3d_WriteFlag 92 1", TraceLines())
         f.Close()
     End Sub
@@ -220,8 +206,8 @@ Public Class FileTests
         Dim f = ShowForm()
         Dim p = TempFile("none.obj")
         f.OutCombo.SelectedIndex = f.OutCombo.FindStringExact("Wavefront")
-        Click(f, f.Write, p)
-        Click(f, f.BufferWrite, p)
+        Press(f.Write, p)
+        Press(f.BufferWrite, p)
         Assert.False(File.Exists(p))
         Assert.DoesNotContain(TraceLines(), Function(l) l.StartsWith("At3d_Write ") OrElse l.StartsWith("At3d_PreBufferWrite"))
         f.Close()

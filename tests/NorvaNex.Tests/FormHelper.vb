@@ -24,6 +24,27 @@ Public Module FormHelper
         File.WriteAllText(TracePath, "")
     End Sub
 
+    ''' <summary>Brings the control's tab pages to the front (PerformClick needs it shown).</summary>
+    Public Sub Reveal(ByVal c As Control)
+        Dim p As Control = c
+        While p IsNot Nothing
+            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
+            p = p.Parent
+        End While
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Reveals the button, then clicks it as ClickAnswering does.</summary>
+    Public Sub Press(ByVal b As Button, ByVal ParamArray answers() As String)
+        Reveal(b)
+        ClickAnswering(b, answers)
+    End Sub
+
+    ''' <summary>The program's own data behind the form (Form1's private at3dData).</summary>
+    Public Function Data(ByVal f As NorvaNex.Form1) As NorvaNex.CAt3dData
+        Return CType(GetType(NorvaNex.Form1).GetField("at3dData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), NorvaNex.CAt3dData)
+    End Function
+
     ''' <summary>Clicks a button while answering the modal forms it opens: each answer is
     ''' either a file name for the next file dialog or the text of a message box button.</summary>
     Public Sub ClickAnswering(ByVal button As Button, ByVal ParamArray answers() As String)
@@ -45,13 +66,13 @@ Public Module FormHelper
     Private Function AnswerForm(ByVal frm As Form, ByVal answer As String) As Boolean
         Dim typeName As String = frm.GetType().Name
         If typeName = "DialogForm" Then
-            Dim combos = AllControls(frm).OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).ToList()
+            Dim combos = AllOf(Of ComboBox)(frm).Where(Function(c) c.GetType() Is GetType(ComboBox)).ToList()
             combos(1).Text = answer
-            Dim ok = AllControls(frm).OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save")
+            Dim ok = AllOf(Of Button)(frm).First(Function(b) b.Text = "Open" OrElse b.Text = "Save")
             ok.PerformClick()
             Return True
         ElseIf typeName = "MessageBoxForm" Then
-            Dim b = AllControls(frm).OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
+            Dim b = AllOf(Of Button)(frm).FirstOrDefault(Function(x) x.Text.Replace("&", "") = answer)
             If b Is Nothing Then Return False
             b.PerformClick()
             Return True
@@ -59,12 +80,13 @@ Public Module FormHelper
         Return False
     End Function
 
-    Private Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
-        Dim list As New List(Of Control)
+    ''' <summary>Every control of type T inside parent, at any depth.</summary>
+    Public Function AllOf(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
         For Each c As Control In parent.Controls
-            list.Add(c)
-            list.AddRange(AllControls(c))
+            If TypeOf c Is T Then found.Add(CType(c, T))
+            found.AddRange(AllOf(Of T)(c))
         Next
-        Return list
+        Return found
     End Function
 End Module

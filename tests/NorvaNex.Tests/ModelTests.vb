@@ -2,20 +2,11 @@
 ' each Transfer-tab button sends its layers, read back on the layer page (Select First/Next Layer).
 Public Class ModelTests
 
-    ''' <summary>Clicks a Transfer-tab button, then walks the layer page from the first layer
-    ''' until the name stops changing; gives "name triangles" for each layer.</summary>
+    ''' <summary>Clicks a Transfer-tab button, then walks the layer page; gives "name
+    ''' triangles" for each layer.</summary>
     Private Function SendAndListLayers(ByVal f As NorvaNex.Form1, ByVal button As Button) As List(Of String)
-        f.TabControl1.SelectedTab = f.TabPageTransfer
-        button.PerformClick()
-        Dim list As New List(Of String)
-        f.SelectFirstLayer.PerformClick()
-        Do While list.Count < 40
-            Dim entry As String = f.LayerMinMaxName.Text.TrimEnd(Chr(0)) & " " & f.LayerTriangles.Text
-            If list.Count > 0 AndAlso list.Last() = entry Then Exit Do
-            list.Add(entry)
-            f.SelectNextLayer.PerformClick()
-        Loop
-        Return list
+        Press(button)
+        Return Layers(f).Select(Function(l) l.Split(" "c)(0) & " " & l.Split(" "c)(2)).ToList()
     End Function
 
     Private Function Calls(ByVal name As String) As List(Of String)

@@ -6,18 +6,18 @@ Public Class SettingsTests
         Dim f = ShowForm()
         f.BackgroundCombo.SelectedIndex = 3
         f.BackgroundRed.Text = "0.1" : f.BackgroundGreen.Text = "0.2" : f.BackgroundBlue.Text = "0.3"
-        ClickOnItsTab(f.BackgroundSet)
+        Press(f.BackgroundSet)
         f.BackgroundCombo.SelectedIndex = 4
         f.BackgroundRed.Text = "0.5" : f.BackgroundGreen.Text = "0.25" : f.BackgroundBlue.Text = "1"
-        ClickOnItsTab(f.BackgroundSet)
+        Press(f.BackgroundSet)
         f.BackgroundCombo.SelectedIndex = 3
-        ClickOnItsTab(f.BackgroundGet)
+        Press(f.BackgroundGet)
         Assert.Equal({"0.1", "0.2", "0.3"}, {f.BackgroundRed.Text, f.BackgroundGreen.Text, f.BackgroundBlue.Text})
         f.BackgroundCombo.SelectedIndex = 4
-        ClickOnItsTab(f.BackgroundGet)
+        Press(f.BackgroundGet)
         Assert.Equal({"0.5", "0.25", "1"}, {f.BackgroundRed.Text, f.BackgroundGreen.Text, f.BackgroundBlue.Text})
         f.Red.Text = "1" : f.Green.Text = "0" : f.Blue.Text = "0"
-        ClickOnItsTab(f.GetDxfPen)
+        Press(f.GetDxfPen)
         Assert.Equal("1", f.DxfPen.Text)
         Assert.Equal({"1", "0", "0"}, {f.DxfRed.Text, f.DxfGreen.Text, f.DxfBlue.Text})
         f.Close()
@@ -27,11 +27,11 @@ Public Class SettingsTests
     Public Sub DxfPenIsTheNearestPaletteColourNotAnExactMatch()
         Dim f = ShowForm()
         f.Red.Text = "0.6" : f.Green.Text = "0.05" : f.Blue.Text = "0.05"
-        ClickOnItsTab(f.GetDxfPen)
+        Press(f.GetDxfPen)
         Assert.Equal("12", f.DxfPen.Text)
         Assert.Equal({"0.65", "0", "0"}, {f.DxfRed.Text, f.DxfGreen.Text, f.DxfBlue.Text})
         f.Red.Text = "0.49" : f.Green.Text = "0.52" : f.Blue.Text = "0.5"
-        ClickOnItsTab(f.GetDxfPen)
+        Press(f.GetDxfPen)
         Assert.Equal("8", f.DxfPen.Text)
         f.Close()
     End Sub
@@ -40,15 +40,15 @@ Public Class SettingsTests
     Public Sub GlobalAmbientAndEachLightShowWhatWasSet()
         Dim f = ShowForm()
         f.OglGlobalAmbientRed.Text = "0.3" : f.OglGlobalAmbientGreen.Text = "0.4" : f.OglGlobalAmbientBlue.Text = "0.5"
-        ClickOnItsTab(f.SetOglGlobalAmbient)
+        Press(f.SetOglGlobalAmbient)
         f.OglGlobalAmbientRed.Text = ""
-        ClickOnItsTab(f.GetOglGlobalAmbient)
+        Press(f.GetOglGlobalAmbient)
         Assert.Equal({"0.3", "0.4", "0.5"}, {f.OglGlobalAmbientRed.Text, f.OglGlobalAmbientGreen.Text, f.OglGlobalAmbientBlue.Text})
         f.OglLight5.Checked = True
         f.OglLightEnabled.Checked = True
         f.OglLightDiffuseRed.Text = "0.7" : f.OglLightDiffuseGreen.Text = "0.6" : f.OglLightDiffuseBlue.Text = "0.5"
         f.OglLightPositionX.Text = "1" : f.OglLightPositionY.Text = "2" : f.OglLightPositionZ.Text = "3"
-        ClickOnItsTab(f.SetOglLight)
+        Press(f.SetOglLight)
         f.OglLight0.Checked = True
         Assert.Equal("1", f.OglLightDiffuseRed.Text)
         Assert.Equal("0", f.OglLightPositionX.Text)
@@ -67,11 +67,11 @@ Public Class SettingsTests
         f.KerkytheaSpotHotFraction.Text = "0.25"
         f.KerkytheaDirectionalRadius.Text = "0.75"
         f.KerkytheaSpotReplace.Checked = True
-        ClickOnItsTab(f.KerkytheaSetData)
+        Press(f.KerkytheaSetData)
         f.KerkytheaPointMultiplier.Text = "" : f.KerkytheaSpotFallOff.Text = ""
         f.KerkytheaSpotHotFraction.Text = "" : f.KerkytheaDirectionalRadius.Text = ""
         f.KerkytheaSpotReplace.Checked = False
-        ClickOnItsTab(f.KerkytheaGetData)
+        Press(f.KerkytheaGetData)
         Assert.Equal({"2.5", "100", "0.25", "0.75"}, {f.KerkytheaPointMultiplier.Text, f.KerkytheaSpotFallOff.Text, f.KerkytheaSpotHotFraction.Text, f.KerkytheaDirectionalRadius.Text})
         Assert.True(f.KerkytheaSpotReplace.Checked)
         f.Close()
@@ -82,8 +82,8 @@ Public Class SettingsTests
         Dim f = ShowForm()
         f.BackgroundCombo.SelectedIndex = 3
         f.BackgroundRed.Text = "1" : f.BackgroundGreen.Text = "0.5" : f.BackgroundBlue.Text = "0"
-        ClickOnItsTab(f.BackgroundSet)
-        ClickOnItsTab(f.GetOglSnapshot)
+        Press(f.BackgroundSet)
+        Press(f.GetOglSnapshot)
         Dim bmp = CType(f.OglSnapshot_Image.Image, System.Drawing.Bitmap)
         For Each p In {New System.Drawing.Point(0, 0), New System.Drawing.Point(bmp.Width - 1, bmp.Height - 1)}
             Dim c = bmp.GetPixel(p.X, p.Y)
@@ -109,7 +109,7 @@ Public Class SettingsTests
                                Next
                            End Sub
         t.Start()
-        ClickOnItsTab(f.TextSelectFont)
+        Press(f.TextSelectFont)
         t.Stop()
         Assert.Contains(TraceLines(), Function(l) l.StartsWith("_controlfp "))
         Assert.False(String.IsNullOrEmpty(chosen))
@@ -118,7 +118,7 @@ Public Class SettingsTests
         f.TextEdit.Text = "Abc"
         f.TextHeight.Text = "2" : f.TextDepth.Text = "0.5" : f.TextBorder.Text = "0.1"
         f.TextExtrude.Checked = True
-        ClickOnItsTab(f.ConvertText)
+        Press(f.ConvertText)
         Dim lines = TraceLines()
         Assert.Contains("At3d_TTF_SetFaceName """ & chosen & """", lines)
         Assert.Contains("At3d_WriteFlag 58 1", lines)
@@ -127,9 +127,9 @@ Public Class SettingsTests
         Assert.Contains("At3d_TTF_SetBorder 0.1", lines)
         Assert.Equal("At3d_TTF_To3D ""Abc"" -> 0", lines.Last())
         Clipboard.SetText("Grüße")
-        ClickOnItsTab(f.TextPaste)
+        Press(f.TextPaste)
         Assert.Equal("Grüße", f.TextUnicodeEdit.Text)
-        ClickOnItsTab(f.ConvertUnicodeText)
+        Press(f.ConvertUnicodeText)
         Assert.Equal("At3d_TTF_Unicode_To_3D ""Grüße"" -> 0", TraceLines().Last())
         f.Close()
     End Sub
@@ -138,22 +138,22 @@ Public Class SettingsTests
     Public Sub OtherSettingsReachTheLibraryAsTyped()
         Dim f = ShowForm()
         f.MayaVersion.Text = "2011"
-        ClickOnItsTab(f.SetMayaVersion)
+        Press(f.SetMayaVersion)
         f.DirectxFramePrefix.Text = "F_"
-        ClickOnItsTab(f.SetDirectxFramePrefix)
+        Press(f.SetDirectxFramePrefix)
         f.NewEmbeddedName.Text = ""
-        ClickOnItsTab(f.RenameEmbeddedTextures)
-        ClickOnItsTab(f.Convert3D_To_2D)
-        ClickOnItsTab(f.SetWhiteForUvLayers)
+        Press(f.RenameEmbeddedTextures)
+        Press(f.Convert3D_To_2D)
+        Press(f.SetWhiteForUvLayers)
         f.RevolveCameraX.Text = "1" : f.RevolveCameraY.Text = "2" : f.RevolveCameraZ.Text = "3" : f.RevolveCameraSeconds.Text = "0.5"
-        ClickOnItsTab(f.RevolveCameraStart)
-        ClickOnItsTab(f.RevolveCameraStop)
+        Press(f.RevolveCameraStart)
+        Press(f.RevolveCameraStop)
         f.RotateCameraSimulateX.Text = "4" : f.RotateCameraSimulateY.Text = "-2" : f.RotateCameraSimulateSeconds.Text = "0.25"
-        ClickOnItsTab(f.RotateCameraSimulateStart)
-        ClickOnItsTab(f.RotateCameraSimulateStop)
-        ClickOnItsTab(f.ShowStatusbar)
-        ClickOnItsTab(f.HideStatusbar)
-        ClickOnItsTab(f.ShowSecurity)
+        Press(f.RotateCameraSimulateStart)
+        Press(f.RotateCameraSimulateStop)
+        Press(f.ShowStatusbar)
+        Press(f.HideStatusbar)
+        Press(f.ShowSecurity)
         Dim lines = TraceLines()
         For Each expected In {"At3d_Set_Maya_Version ""2011""", "At3d_Set_DirectX_Frame_Prefix 1 ""F_""",
                               "At3d_Rename_Embedded_Textures ""null""", "At3d_Convert_3D_To_2D", "At3d_Set_White_For_UV_Layers",
@@ -179,20 +179,20 @@ Public Class SettingsTests
         f.XyzRows.Text = "3" : f.XyzColumns.Text = "4"
         f.XyzFromRow.Text = "1" : f.XyzToRow.Text = "2" : f.XyzFromColumn.Text = "0" : f.XyzToColumn.Text = "3"
         f.InCombo.SelectedIndex = 41
-        ClickAnswering(OnItsTab(f.Read), xyz)
+        Press(f.Read, xyz)
         f.XyzScanType.Checked = True
         f.XyzScaleZ.Checked = True : f.XyzScaleFactorZ.Text = "2.5"
         f.XyzUseNoData.Checked = True : f.XyzNoDataValue.Text = "-9999" : f.XyzNoDataReplaceValue.Text = "7"
-        ClickAnswering(OnItsTab(f.Read), xyz)
+        Press(f.Read, xyz)
         f.BitmapTo3D_SkipDlg.Checked = True
         f.BitmapTo3D_ExtrudeHeight.Text = "1.5"
         f.InCombo.SelectedIndex = 5
-        ClickAnswering(OnItsTab(f.Read), bmp)
+        Press(f.Read, bmp)
         f.BitmapToDem_SkipDlg.Checked = True
         f.BitmapToDem_Multiplier1.Text = "2" : f.BitmapToDem_Multiplier2.Text = "3"
         f.BitmapToDem_MinHeight.Text = "1" : f.BitmapToDem_Spacing.Text = "10"
         f.InCombo.SelectedIndex = 6
-        ClickAnswering(OnItsTab(f.Read), bmp)
+        Press(f.Read, bmp)
         File.Delete(bmp) ' Mono's image file dialogs hang on a folder that holds an image
         Dim lines = TraceLines()
         For Each expected In {"At3d_XYZ_SetDelimiters "", ;""", "At3d_XYZ_SetRowsColumns 3 4", "At3d_XYZ_SetClipRectangle 1 2 0 3",
@@ -204,30 +204,3 @@ Public Class SettingsTests
         f.Close()
     End Sub
 End Class
-
-Friend Module SettingsTestHelper
-    ''' <summary>Shows the tab page that holds the control (a button on a hidden page does not
-    ''' click) and returns the control.</summary>
-    Friend Function OnItsTab(Of T As Control)(ByVal control As T) As T
-        Dim c As Control = control
-        While Not TypeOf c Is TabPage
-            c = c.Parent
-        End While
-        CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
-        Application.DoEvents()
-        Return control
-    End Function
-
-    Friend Sub ClickOnItsTab(ByVal button As Button)
-        OnItsTab(button).PerformClick()
-    End Sub
-
-    Friend Function AllOf(Of T As Control)(ByVal parent As Control) As List(Of T)
-        Dim found As New List(Of T)
-        For Each c As Control In parent.Controls
-            If TypeOf c Is T Then found.Add(CType(c, T))
-            found.AddRange(AllOf(Of T)(c))
-        Next
-        Return found
-    End Function
-End Module

@@ -3,25 +3,6 @@ Imports System.Reflection
 Imports NorvaNex
 
 Friend Module StoreTestHelper
-    ''' <summary>Brings the control's tab pages to the front (PerformClick needs it shown).</summary>
-    Sub Reveal(ByVal c As Control)
-        Dim p As Control = c
-        While p IsNot Nothing
-            If TypeOf p Is TabPage Then CType(p.Parent, TabControl).SelectedTab = CType(p, TabPage)
-            p = p.Parent
-        End While
-        Application.DoEvents()
-    End Sub
-
-    Sub Press(ByVal b As Button)
-        Reveal(b)
-        b.PerformClick()
-    End Sub
-
-    Function Data(ByVal f As Form1) As CAt3dData
-        Return CType(GetType(Form1).GetField("at3dData", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), CAt3dData)
-    End Function
-
     ''' <summary>CAt3dData's layer list (Nothing when empty), the array itself: changes stick.</summary>
     Function List(ByVal f As Form1) As CAt3dData.Data_3D()
         Return CType(GetType(CAt3dData).GetField("dataList", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Data(f)), CAt3dData.Data_3D())

@@ -4,39 +4,39 @@ Public Class ViewTests
     Public Sub CameraBoxesShowWhatTheLibraryHoldsAfterEachSetStepAndZoom()
         Dim f = ShowForm()
         f.CameraXViewPoint.Text = "1" : f.CameraYViewPoint.Text = "2" : f.CameraZViewPoint.Text = "3"
-        ClickOnItsTab(f.SetCameraViewPoint)
-        ClickOnItsTab(f.SetCameraRotateSpeed1)
+        Press(f.SetCameraViewPoint)
+        Press(f.SetCameraRotateSpeed1)
         Assert.Equal("R1", f.CameraRotateSpeed.Text)
         f.CameraXAngle.Text = "10" : f.CameraYAngle.Text = "20" : f.CameraZAngle.Text = "30"
-        ClickOnItsTab(f.SetCameraAngles)
+        Press(f.SetCameraAngles)
         f.CameraStepAngle.Text = "5"
-        ClickOnItsTab(f.SetCameraXAngle2)
-        ClickOnItsTab(f.SetCameraZAngle1)
+        Press(f.SetCameraXAngle2)
+        Press(f.SetCameraZAngle1)
         Assert.Equal({"15", "20", "25"}, {f.CameraXAngle.Text, f.CameraYAngle.Text, f.CameraZAngle.Text})
         f.CameraXPan.Text = "3" : f.CameraZPan.Text = "4"
-        ClickOnItsTab(f.SetCameraPan)
+        Press(f.SetCameraPan)
         f.CameraStepPan.Text = "2"
-        ClickOnItsTab(f.SetCameraXPan1)
+        Press(f.SetCameraXPan1)
         Assert.Equal({"1", "4"}, {f.CameraXPan.Text, f.CameraZPan.Text})
         f.CameraInitialDistance.Text = "20"
-        ClickOnItsTab(f.SetCameraInitialDistance)
+        Press(f.SetCameraInitialDistance)
         f.CameraDistance.Text = "12"
-        ClickOnItsTab(f.SetCameraDistance)
-        ClickOnItsTab(f.SetCameraZoomSpeed2)
+        Press(f.SetCameraDistance)
+        Press(f.SetCameraZoomSpeed2)
         Assert.Equal("Z2", f.CameraZoomSpeed.Text)
-        ClickOnItsTab(f.ZoomIn)
-        ClickOnItsTab(f.GetCameraDistance)
+        Press(f.ZoomIn)
+        Press(f.GetCameraDistance)
         Assert.Equal("10", f.CameraDistance.Text)
-        ClickOnItsTab(f.ZoomOut) : ClickOnItsTab(f.ZoomOut)
-        ClickOnItsTab(f.GetCameraDistance)
+        Press(f.ZoomOut) : Press(f.ZoomOut)
+        Press(f.GetCameraDistance)
         Assert.Equal("14", f.CameraDistance.Text)
         f.CameraFieldOfView.Text = "45"
-        ClickOnItsTab(f.SetCameraFieldOfView)
+        Press(f.SetCameraFieldOfView)
         f.CameraStepFOV.Text = "5"
-        ClickOnItsTab(f.SetCameraFOV2)
+        Press(f.SetCameraFOV2)
         Assert.Equal("50", f.CameraFieldOfView.Text)
         Assert.Equal({"1", "2", "3"}, {f.CameraXViewPoint.Text, f.CameraYViewPoint.Text, f.CameraZViewPoint.Text})
-        ClickOnItsTab(f.ZoomReset)
+        Press(f.ZoomReset)
         Assert.Equal({"0", "0", "0"}, {f.CameraXViewPoint.Text, f.CameraYViewPoint.Text, f.CameraZViewPoint.Text})
         Assert.Equal({"0", "0", "0"}, {f.CameraXAngle.Text, f.CameraYAngle.Text, f.CameraZAngle.Text})
         Assert.Equal("20", f.CameraDistance.Text)
@@ -48,31 +48,31 @@ Public Class ViewTests
     Public Sub SettingReplacesCameraValuesStepsAddToThemAndFieldOfViewStaysUnder180()
         Dim f = ShowForm()
         f.CameraXAngle.Text = "10" : f.CameraYAngle.Text = "0" : f.CameraZAngle.Text = "0"
-        ClickOnItsTab(f.SetCameraAngles)
-        ClickOnItsTab(f.SetCameraAngles)
+        Press(f.SetCameraAngles)
+        Press(f.SetCameraAngles)
         Assert.Equal("10", f.CameraXAngle.Text)
         f.CameraXPan.Text = "7" : f.CameraZPan.Text = "0"
-        ClickOnItsTab(f.SetCameraPan)
+        Press(f.SetCameraPan)
         f.CameraStepPan.Text = "2"
-        ClickOnItsTab(f.SetCameraXPan2) : ClickOnItsTab(f.SetCameraXPan2)
+        Press(f.SetCameraXPan2) : Press(f.SetCameraXPan2)
         Assert.Equal("11", f.CameraXPan.Text)
         f.CameraFieldOfView.Text = "178"
-        ClickOnItsTab(f.SetCameraFieldOfView)
+        Press(f.SetCameraFieldOfView)
         f.CameraStepFOV.Text = "5"
-        ClickOnItsTab(f.SetCameraFOV2)
+        Press(f.SetCameraFOV2)
         Assert.Equal("178", f.CameraFieldOfView.Text)
         f.CameraFieldOfView.Text = "0"
-        ClickOnItsTab(f.SetCameraFieldOfView)
-        ClickOnItsTab(f.GetCameraFieldOfView)
+        Press(f.SetCameraFieldOfView)
+        Press(f.GetCameraFieldOfView)
         Assert.Equal("178", f.CameraFieldOfView.Text)
         ' reversed zoom: Zoom In moves the camera away
         f.CameraDistance.Text = "12"
-        ClickOnItsTab(f.SetCameraDistance)
-        ClickOnItsTab(f.SetCameraZoomSpeed1)
+        Press(f.SetCameraDistance)
+        Press(f.SetCameraZoomSpeed1)
         f.ReverseZoomDirection.Checked = True
-        ClickOnItsTab(f.ZoomIn)
+        Press(f.ZoomIn)
         f.ReverseZoomDirection.Checked = False
-        ClickOnItsTab(f.GetCameraDistance)
+        Press(f.GetCameraDistance)
         Assert.Equal("13", f.CameraDistance.Text)
         f.Close()
     End Sub
@@ -88,7 +88,7 @@ Public Class ViewTests
         For Each b In {f.HideWindow, f.ShowWindow, f.SizeWindow2, f.MoveWindow2, f.OnTopYes, f.UseBBox, f.Parallel, f.XyzOn,
                        f.DeleteQuads, f.ShowQuads, f.DepthBufferOn, f.InvertAllLayerTransparencies, f.MakeAllLayersOpaque,
                        f.ViewTop, f.ViewShaded, f.ViewSolid, f.OglLightsMaterials}
-            ClickOnItsTab(b)
+            Press(b)
         Next
         f.RenderCombo.SelectedIndex = 6
         f.CullBackFaces.Checked = Not f.CullBackFaces.Checked
@@ -96,12 +96,12 @@ Public Class ViewTests
         f.DisplayStage.Checked = Not f.DisplayStage.Checked
         f.DisplayBackgroundImage.Checked = Not f.DisplayBackgroundImage.Checked
         f.TriQuadNormalAngle.Text = "7" : f.TriQuadEdgeAngle.Text = "120"
-        ClickOnItsTab(f.MakeQuads)
+        Press(f.MakeQuads)
         f.StageGridSpacing.Text = "2" : f.StageWidth.Text = "10" : f.StageDepth.Text = "8"
         f.StageOriginX.Text = "1" : f.StageOriginY.Text = "-1"
-        ClickOnItsTab(f.ChangeStage)
-        ClickAnswering(OnItsTab(f.GetStageImage), stageImage)
-        ClickAnswering(OnItsTab(f.SelectBackgroundImage), backImage)
+        Press(f.ChangeStage)
+        Press(f.GetStageImage, stageImage)
+        Press(f.SelectBackgroundImage, backImage)
         File.Delete(stageImage) : File.Delete(backImage) ' Mono's image file dialogs hang on a folder that holds an image
         Dim lines = TraceLines()
         For Each expected In {"At3d_Hide", "At3d_Show", "At3d_Size 350 250", "At3d_Position 10 40", "At3d_FormStyle 1",
