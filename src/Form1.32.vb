@@ -235,8 +235,8 @@ Partial Public Class Form1
         ' A result below 1 means no snapshot was taken. The picture box keeps its current image.
         If result < 1 Then Return
 
-        ' Each 24-bit row takes 3 bytes per pixel, rounded up to a multiple of 4 as GDI+ requires
-        ' for a stride. For example, wid = 5 gives 15 bytes, which rounds to 16.
+        ' lineWidth is 3 bytes per pixel rounded up to a multiple of 4 (wid = 5 gives 16); it is
+        ' not used, as the 32-bit bitmap below allocates its own rows.
         lineWidth = ((3 * wid + 3) \ 4) * 4
 
         ' The previous bitmap is disposed before it is replaced, so each click does not leave a
@@ -245,13 +245,13 @@ Partial Public Class Form1
         Else
             OglSnapShot_Bitmap.Dispose()
         End If
-        ' The bitmap allocates its own rows: a stride with no pixel memory (dataOfst is zero)
-        ' corrupted Mono's heap.
-        OglSnapShot_Bitmap = New Bitmap(wid, hgt, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
+        ' The bitmap allocates its own rows of 4 bytes per pixel: a stride with no pixel memory
+        ' (dataOfst is zero) corrupted Mono's heap, and Mono shows a 24-bit bitmap as nothing.
+        OglSnapShot_Bitmap = New Bitmap(wid, hgt, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
         OglSnapshot_Image.Image = OglSnapShot_Bitmap
 
         For yIdx = 0 To hgt - 1
-            ' Source rows are packed at wid * 4 bytes each, unlike the padded rows of the bitmap.
+            ' Source rows are packed at wid * 4 bytes each; SetPixel places each pixel in the bitmap.
             snapshotIndex = yIdx * wid * 4
             For xIdx = 0 To wid - 1
                 red = pixBuff(snapshotIndex)

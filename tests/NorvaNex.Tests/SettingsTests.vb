@@ -84,9 +84,14 @@ Public Class SettingsTests
         f.BackgroundRed.Text = "1" : f.BackgroundGreen.Text = "0.5" : f.BackgroundBlue.Text = "0"
         Press(f.BackgroundSet)
         Press(f.GetOglSnapshot)
-        Dim bmp = CType(f.OglSnapshot_Image.Image, System.Drawing.Bitmap)
-        For Each p In {New System.Drawing.Point(0, 0), New System.Drawing.Point(bmp.Width - 1, bmp.Height - 1)}
-            Dim c = bmp.GetPixel(p.X, p.Y)
+        Application.DoEvents()
+        Dim box = f.OglSnapshot_Image
+        Dim screen As New System.Drawing.Bitmap(box.Width, box.Height)
+        Using g = System.Drawing.Graphics.FromImage(screen)
+            g.CopyFromScreen(box.PointToScreen(System.Drawing.Point.Empty), System.Drawing.Point.Empty, box.Size)
+        End Using
+        For Each p In {New System.Drawing.Point(1, 1), New System.Drawing.Point(box.Width - 2, box.Height - 2)}
+            Dim c = screen.GetPixel(p.X, p.Y)
             Assert.Equal({255, 128, 0}, {CInt(c.R), CInt(c.G), CInt(c.B)})
         Next
         f.Close()
