@@ -45,7 +45,7 @@ Partial Public Class CAt3dData
         '
         ReDim cName(LEN_LAYER_NAME - 1)
         '   the dll only takes ASCII characters
-        cName = AE.GetBytes("Square") '   fill the array
+        AE.GetBytes("Square", 0, "Square".Length, cName, 0) '   fill the array
         At3d_checkName(cName(0))
         ' Clears whatever model was loaded before, so afterwards the library holds only the
         ' square.
@@ -591,7 +591,7 @@ Partial Public Class CAt3dData
                 '
                 mGood = 1
                 If dataL.xyz_uv Is Nothing Then mGood = 0
-                If err = 0 And mGood And dataL.uvFlag Then
+                If err = 0 And mGood <> 0 And dataL.uvFlag <> 0 Then
                     Dim res As Integer
                     For index = 0 To dataL.triangleCount - 1
                         Dim uv(5) As Single
@@ -693,6 +693,7 @@ Partial Public Class CAt3dData
         If greenMonk.xyz Is Nothing Then mGood = 0
         If greenMonk.triangle4 Is Nothing Then mGood = 0
         If mGood = 0 Then
+            At3d_writeFlag(51, saveLogging)
             Exit Sub
         End If
 
