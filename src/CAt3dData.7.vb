@@ -607,6 +607,8 @@ NoNorms:
                      errorFlg = errorFlg + 1
                      Exit For
                   End If
+               ElseIf iface < ifac Then
+                  iface = iface + 1
                End If
             Next
             If errorFlg <> 0 Then Exit For
