@@ -205,7 +205,7 @@ Partial Public Class CAt3dData
             Dim fname_bytes() As Byte
             ' ASCIIEncoding turns any character outside ASCII into '?', so a path holding such
             ' characters reaches the library altered.
-            fname_bytes = AE.GetBytes(stageImageName)
+            fname_bytes = AE.GetBytes(stageImageName & Chr(0))
             At3d_SetStageImage(fname_bytes(0))
         End If
 
@@ -291,7 +291,7 @@ Partial Public Class CAt3dData
             backgroundImageName = dlg.FileName
             ' do At3d stuff
             Dim fname_bytes() As Byte
-            fname_bytes = AE.GetBytes(backgroundImageName)
+            fname_bytes = AE.GetBytes(backgroundImageName & Chr(0))
             At3d_SetBackgroundImage(fname_bytes(0))
         End If
     End Sub
@@ -548,7 +548,7 @@ Partial Public Class CAt3dData
 
             ' CREATE TRANSFER LAYER = !!!
             ReDim nameString(LEN_LAYER_NAME - 1)
-            nameString = AE.GetBytes("Shape1")
+            AE.GetBytes("Shape1", 0, 6, nameString, 0)
             At3d_CheckName(nameString(0))
             redGreenBlue.red = 1.0
             redGreenBlue.green = 1.0
@@ -586,7 +586,7 @@ Partial Public Class CAt3dData
 
                 ' CREATE TRANSFER LAYER ===== !!!
                 ReDim nameString(LEN_LAYER_NAME - 1)
-                nameString = AE.GetBytes("Shape2")
+                AE.GetBytes("Shape2", 0, 6, nameString, 0)
                 At3d_CheckName(nameString(0))
                 redGreenBlue.red = 1.0
                 redGreenBlue.green = 1.0
