@@ -589,7 +589,7 @@ Partial Public Class Form1
             ' Only the extension changes, so the output sits beside the input file; for example
             ' "terrain.obj" becomes "terrain.xyz".
             nameString = Path.ChangeExtension(at3dData.inName, ".xyz")
-            byteArray = AE.GetBytes(nameString)
+            byteArray = AE.GetBytes(nameString & vbNullChar)
             ' byteArray is filled only on this branch. It stays Nothing on the other branch, which
             ' passes 0 and never touches it.
             Call At3d_Convert_Mesh_To_Landscape(byteArray(0), at3dData.meshToLandscape.dropElevation, at3dData.meshToLandscape.baseThickness)
