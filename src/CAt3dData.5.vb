@@ -733,7 +733,7 @@ Partial Public Class CAt3dData
         numbVerts = 4               ' Number of verts that make up the square.
 
         layerName = New Byte(LEN_LAYER_NAME - 1) {}
-        layerName = AE.GetBytes("Square")    ' Transfer layer name "Square" to dll.
+        AE.GetBytes("Square", 0, "Square".Length, layerName, 0)    ' Transfer layer name "Square" to dll.
         Call At3d_CheckName(layerName(0))      ' Must use on name to get rid of illegal chars.
 
         Call Clear_All_Objects()                ' Need to start with object completely empty.
@@ -859,7 +859,7 @@ Partial Public Class CAt3dData
         numbVerts = 4               ' Number of verts that make up the square.
 
         layerName = New Byte(LEN_LAYER_NAME - 1) {}
-        layerName = AE.GetBytes("Square")    ' Transfer layer name "Square" to dll.
+        AE.GetBytes("Square", 0, "Square".Length, layerName, 0)    ' Transfer layer name "Square" to dll.
         Call At3d_CheckName(layerName(0))      ' Must use on name to get rid of illegal chars.
 
         Call Clear_All_Objects()                ' Need to start with object completely empty.

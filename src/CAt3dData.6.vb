@@ -188,7 +188,7 @@ Partial Public Class CAt3dData
                 Dim cName() As Byte
                 ReDim cName(LEN_LAYER_NAME - 1)
                 '   the dll only takes ASCII characters
-                cName = AE.GetBytes(dataL.name) '   fill the array
+                AE.GetBytes(dataL.name, 0, dataL.name.Length, cName, 0) '   fill the array
                 At3d_checkName(cName(0))
                 '   create the layer
                 If At3d_createlayer(cName(0)) = 0 Then
@@ -360,7 +360,7 @@ Partial Public Class CAt3dData
                 Dim cName() As Byte
                 ReDim cName(LEN_LAYER_NAME - 1)
                 '   the dll only takes ASCII characters
-                cName = AE.GetBytes(dataL.name) '   fill the array
+                AE.GetBytes(dataL.name, 0, dataL.name.Length, cName, 0) '   fill the array
                 At3d_checkName(cName(0))
                 '   create the layer
                 If At3d_createlayer(cName(0)) = 0 Then
@@ -529,7 +529,7 @@ Partial Public Class CAt3dData
                 Dim cName() As Byte
                 ReDim cName(LEN_LAYER_NAME - 1)
                 '   the dll only takes ASCII characters
-                cName = AE.GetBytes(dataL.name) '   fill the array
+                AE.GetBytes(dataL.name, 0, dataL.name.Length, cName, 0) '   fill the array
                 At3d_checkName(cName(0))
                 '   create the layer
                 If At3d_createlayer(cName(0)) = 0 Then

@@ -49,7 +49,7 @@ Partial Public Class CAt3dData
 
                'set layer name and create layer
                Dim b80() As Byte = New Byte(LEN_LAYER_NAME - 1) {}
-               b80 = AE.GetBytes(.name)
+               AE.GetBytes(.name, 0, .name.Length, b80, 0)
                ' The same buffer names the layer in every later call for it, so creation and all
                ' lookups use identical bytes.
                Call At3dPrototypes.At3d_CheckName(b80(0))
