@@ -127,9 +127,7 @@ Partial Public Class CAt3dData
                If .xyz_uv Is Nothing Then
                   k0 = 0
                End If
-               ' This is a bitwise And: -1 And 1 And uvFlag. An integer uvFlag passes only if its
-               ' lowest bit is set, so 1 passes and 2 does not.
-               If (retcod = 0) And k0 And .uvFlag Then
+               If (retcod = 0) And k0 <> 0 And .uvFlag <> 0 Then
 
                   For itri = 0 To .triangleCount - 1
 
