@@ -9,6 +9,9 @@ Partial Public Class Form1
 
     Public Sub New()
         MyBase.New()
+        ' Numbers become text with a period as the decimal point in every culture, as Val reads
+        ' them back.
+        System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
         InitializeComponent()
         at3dData = New CAt3dData
         If at3dData Is Nothing Then

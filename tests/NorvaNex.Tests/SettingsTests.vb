@@ -78,6 +78,25 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub FractionsSurviveGetThenSetInACommaCulture()
+        Dim before = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim f = ShowForm()
+            f.KerkytheaPointMultiplier.Text = "2.5"
+            f.CameraDistance.Text = "12.5"
+            For i As Integer = 1 To 2
+                Press(f.KerkytheaSetData) : Press(f.KerkytheaGetData)
+                Press(f.SetCameraDistance) : Press(f.GetCameraDistance)
+            Next
+            Assert.Equal({"2.5", "12.5"}, {f.KerkytheaPointMultiplier.Text, f.CameraDistance.Text})
+            f.Close()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = before
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SnapshotShowsAFrameOfTheBackgroundColour()
         Dim f = ShowForm()
         f.BackgroundCombo.SelectedIndex = 3
