@@ -316,21 +316,21 @@ Partial Public Class Form1
         End If
 
         'display the data
-        KerkytheaDirectionalMultiplier.Text = at3dData.kerkytheaDirectionalMultiplier.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        ' Numbers become text with a period as the decimal point in every culture, and
+        KerkytheaDirectionalMultiplier.Text = at3dData.kerkytheaDirectionalMultiplier
+        ' Numbers become text through implicit conversion in the current culture, and
         ' KerkytheaSetData_Click reads them back with Val.
-        KerkytheaPointMultiplier.Text = at3dData.kerkytheaPointMultiplier.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaSpotMultiplier.Text = at3dData.kerkytheaSpotMultiplier.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaDirectionalFallOff.Text = at3dData.kerkytheaDirectionalFallOff.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaPointFallOff.Text = at3dData.kerkytheaPointFallOff.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaSpotFallOff.Text = at3dData.kerkytheaSpotFallOff.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaDirectionalHotSpot.Text = at3dData.kerkytheaDirectionalHotSpot.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaPointHotSpot.Text = at3dData.kerkytheaPointHotSpot.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaSpotHotSpot.Text = at3dData.kerkytheaSpotHotSpot.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaSpotHotFraction.Text = at3dData.kerkytheaSpotHotFraction.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaDirectionalRadius.Text = at3dData.kerkytheaDirectionalRadius.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaPointRadius.Text = at3dData.kerkytheaPointRadius.ToString(System.Globalization.CultureInfo.InvariantCulture)
-        KerkytheaSpotRadius.Text = at3dData.kerkytheaSpotRadius.ToString(System.Globalization.CultureInfo.InvariantCulture)
+        KerkytheaPointMultiplier.Text = at3dData.kerkytheaPointMultiplier
+        KerkytheaSpotMultiplier.Text = at3dData.kerkytheaSpotMultiplier
+        KerkytheaDirectionalFallOff.Text = at3dData.kerkytheaDirectionalFallOff
+        KerkytheaPointFallOff.Text = at3dData.kerkytheaPointFallOff
+        KerkytheaSpotFallOff.Text = at3dData.kerkytheaSpotFallOff
+        KerkytheaDirectionalHotSpot.Text = at3dData.kerkytheaDirectionalHotSpot
+        KerkytheaPointHotSpot.Text = at3dData.kerkytheaPointHotSpot
+        KerkytheaSpotHotSpot.Text = at3dData.kerkytheaSpotHotSpot
+        KerkytheaSpotHotFraction.Text = at3dData.kerkytheaSpotHotFraction
+        KerkytheaDirectionalRadius.Text = at3dData.kerkytheaDirectionalRadius
+        KerkytheaPointRadius.Text = at3dData.kerkytheaPointRadius
+        KerkytheaSpotRadius.Text = at3dData.kerkytheaSpotRadius
 
     End Sub
 
