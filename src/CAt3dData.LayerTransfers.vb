@@ -251,6 +251,7 @@ Partial Public Class CAt3dData
 
                 layerName = AE.GetBytes(dataList(b).name)
                 If (At3d_CreateLayer(layerName(0)) = 0) Then ' Set up a layer to be filled with a obj.
+                    a = 1                                      ' Counts as one error, so the dll is emptied below.
                     Exit For
                 End If
 
@@ -520,7 +521,7 @@ Partial Public Class CAt3dData
                 If Not (textText.Length = 0) Then
                     ' ASCIIEncoding turns every character above 127 into "?", so text outside
                     ' ASCII has to go through the unicode branch with unicodeFlag set.
-                    data1 = AE.GetBytes(textText)
+                    data1 = AE.GetBytes(textText & vbNullChar)
                     fileLoaded = At3d_TTF_To3D(data1(0))           ' Convert text to 3d.
                 End If
             End If
