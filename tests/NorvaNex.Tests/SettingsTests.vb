@@ -193,8 +193,11 @@ Public Class SettingsTests
     Public Sub XyzAndBitmapReadSettingsReachTheLibraryAsTyped()
         Dim dir = Path.Combine(Path.GetTempPath(), "settings-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir) ' kept: Mono's file dialog opens on the last folder it used
-        Dim xyz = Path.Combine(dir, "grid.xyz"), bmp = Path.Combine(dir, "relief.bmp")
-        File.WriteAllText(xyz, "0 0 0") : File.WriteAllText(bmp, "")
+        Dim xyz = Path.Combine(dir, "grid.xyz"), bmp = Path.Combine(dir, "to3d", "relief.bmp"), dem = Path.Combine(dir, "dem", "relief.bmp")
+        File.WriteAllText(xyz, "0 0 0")
+        For Each image In {bmp, dem} ' each in its own folder: Mono's image file dialogs hang on a folder that holds an image
+            Directory.CreateDirectory(Path.GetDirectoryName(image)) : File.WriteAllText(image, "")
+        Next
         Dim f = ShowForm()
         f.XyzSkipDlg.Checked = True
         f.XyzMeshType.Checked = True
@@ -212,12 +215,13 @@ Public Class SettingsTests
         f.BitmapTo3D_ExtrudeHeight.Text = "1.5"
         f.InCombo.SelectedIndex = 5
         Press(f.Read, bmp)
+        File.Delete(bmp)
         f.BitmapToDem_SkipDlg.Checked = True
         f.BitmapToDem_Multiplier1.Text = "2" : f.BitmapToDem_Multiplier2.Text = "3"
         f.BitmapToDem_MinHeight.Text = "1" : f.BitmapToDem_Spacing.Text = "10"
         f.InCombo.SelectedIndex = 6
-        Press(f.Read, bmp)
-        File.Delete(bmp) ' Mono's image file dialogs hang on a folder that holds an image
+        Press(f.Read, dem)
+        File.Delete(dem)
         Dim lines = TraceLines()
         For Each expected In {"At3d_XYZ_SetDelimiters "", ;""", "At3d_XYZ_SetRowsColumns 3 4", "At3d_XYZ_SetClipRectangle 1 2 0 3",
                               "At3d_XYZ_SetDxfOutFile """ & Path.ChangeExtension(xyz, ".dxf") & """ 1",

@@ -81,8 +81,10 @@ Public Class ViewTests
     Public Sub ViewerRenderQuadStageAndBackgroundControlsReachTheLibraryAsTyped()
         Dim dir = Path.Combine(Path.GetTempPath(), "view-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir) ' kept: Mono's file dialog opens on the last folder it used
-        Dim stageImage = Path.Combine(dir, "stage.png"), backImage = Path.Combine(dir, "back.png")
-        File.WriteAllText(stageImage, "") : File.WriteAllText(backImage, "")
+        Dim stageImage = Path.Combine(dir, "stage", "stage.png"), backImage = Path.Combine(dir, "back", "back.png")
+        For Each image In {stageImage, backImage} ' each in its own folder: Mono's image file dialogs hang on a folder that holds an image
+            Directory.CreateDirectory(Path.GetDirectoryName(image)) : File.WriteAllText(image, "")
+        Next
         Dim f = ShowForm()
         ClearTrace()
         For Each b In {f.HideWindow, f.ShowWindow, f.SizeWindow2, f.MoveWindow2, f.OnTopYes, f.UseBBox, f.Parallel, f.XyzOn,
@@ -101,8 +103,9 @@ Public Class ViewTests
         f.StageOriginX.Text = "1" : f.StageOriginY.Text = "-1"
         Press(f.ChangeStage)
         Press(f.GetStageImage, stageImage)
+        File.Delete(stageImage)
         Press(f.SelectBackgroundImage, backImage)
-        File.Delete(stageImage) : File.Delete(backImage) ' Mono's image file dialogs hang on a folder that holds an image
+        File.Delete(backImage)
         Dim lines = TraceLines()
         For Each expected In {"At3d_Hide", "At3d_Show", "At3d_Size 350 250", "At3d_Position 10 40", "At3d_FormStyle 1",
                               "At3d_UseWireframe 0", "At3d_ViewType 1", "At3d_PlaneIndicator 1", "At3d_WriteFlag 123 1",
